@@ -1,0 +1,235 @@
+Imports System.Data.OleDb
+Imports Microsoft.Win32
+Imports System.Management
+Imports DiscUtils.Iso9660
+Imports System.Threading.Thread
+Partial Public Class Form1
+    Inherits System.Windows.Forms.Form
+
+    Private Sub Обзор_образа_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Обзор_образа.Click
+        OpenFileDialog1.Filter = ТС.ПолучитьТекст(24) + " (*.ISO)|*.ISO"
+        If OpenFileDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
+            Путь_к_образу.Text = OpenFileDialog1.FileName
+            Название_образа.Text = Тип_дистрибутива.НазваниеСистемы_Образ(Путь_к_образу.Text)
+            тип2 = Тип_дистрибутива.ТипСистемы_Образ(Путь_к_образу.Text).ToString
+        Else
+            Путь_к_образу.Text = ""
+            Название_образа.Text = ""
+            тип2 = ""
+        End If
+
+        ' Select Case True runs the first Case whose condition is True. At most one message is
+        ' shown, and the picked image is cleared.
+        Dim Switch As Boolean = True
+
+        Select Case Switch
+            ' A Loader image is always refused, whatever the list holds.
+            Case тип2 = mlst.Меню_загрузчика.Тип.Loader.ToString
+                Путь_к_образу.Text = ""
+                Название_образа.Text = ""
+                MsgBox(ТС.ПолучитьТекст(96), vbCritical)
+            Case (флагвиста And тип2 = mlst.Меню_загрузчика.Тип.BOOTMGR.ToString)
+                Путь_к_образу.Text = ""
+                Название_образа.Text = ""
+                MsgBox(ТС.ПолучитьТекст(95), vbCritical)
+            Case (флагвиста And тип2 = mlst.Меню_загрузчика.Тип.NTLDR.ToString)
+                Путь_к_образу.Text = ""
+                Название_образа.Text = ""
+                MsgBox(ТС.ПолучитьТекст(95), vbCritical)
+            Case (флагAlkid And тип2 = mlst.Меню_загрузчика.Тип.Win9x.ToString)
+                Путь_к_образу.Text = ""
+                Название_образа.Text = ""
+                MsgBox(ТС.ПолучитьТекст(98), vbCritical)
+            Case (флагAlkid And тип2 = mlst.Меню_загрузчика.Тип.Win9xme.ToString)
+                Путь_к_образу.Text = ""
+                Название_образа.Text = ""
+                MsgBox(ТС.ПолучитьТекст(98), vbCritical)
+        End Select
+    End Sub
+
+    Private Sub Добавить2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Добавить2.Click
+        ' Once set, these flags make Обзор_образа_Click refuse later images of the same group.
+        ' BOOTMGR and NTLDR share one flag, and Win9x and Win9xme share the other.
+        Dim Switch As Boolean = тип2 = mlst.Меню_загрузчика.Тип.BOOTMGR.ToString
+        If Switch Then
+            флагвиста = True
+        End If
+
+        Switch = тип2 = mlst.Меню_загрузчика.Тип.NTLDR.ToString
+        If Switch Then
+            флагвиста = True
+        End If
+
+        Switch = тип2 = mlst.Меню_загрузчика.Тип.Win9x.ToString
+        If Switch Then
+            флагAlkid = True
+        End If
+
+        Switch = тип2 = mlst.Меню_загрузчика.Тип.Win9xme.ToString
+        If Switch Then
+            флагAlkid = True
+        End If
+
+        Список.Items.Add(x + 1)
+        Список.Items(x).SubItems.Add(Название_образа.Text)
+        Список.Items(x).SubItems.Add(Путь_к_образу.Text)
+        Список.Items(x).SubItems.Add(тип2)
+        x += 1
+        Заполненность()
+        ОчисткаПолей()
+    End Sub
+    Private Sub Название_образа_TextChanged(sender As Object, e As System.EventArgs) Handles Название_образа.TextChanged
+        ЗаполненностьШапки1()
+    End Sub
+
+    Private Sub Удалить2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Удалить2.Click
+
+        Dim itemNode As ListViewItem
+
+        If Список.SelectedItems.Count > 0 Then
+            itemNode = Список.SelectedItems(0)
+            ' Decremented only when a row is selected, so x keeps pace with the row count.
+            x -= 1
+        Else
+            itemNode = Nothing
+        End If
+
+        Dim Switch As Boolean = True
+
+        Select Case Switch
+            ' Column 3 holds the type name. Removing its entry clears the matching flag, so that
+            ' type can be added again. Grub also clears флагвиста.
+            Case (itemNode.SubItems(3).Text = mlst.Меню_загрузчика.Тип.Grub.ToString) : флагвиста = False
+            Case (itemNode.SubItems(3).Text = mlst.Меню_загрузчика.Тип.BOOTMGR.ToString) : флагвиста = False
+            Case (itemNode.SubItems(3).Text = mlst.Меню_загрузчика.Тип.NTLDR.ToString) : флагвиста = False
+            Case (itemNode.SubItems(3).Text = mlst.Меню_загрузчика.Тип.Win9x.ToString) : флагAlkid = False
+            Case (itemNode.SubItems(3).Text = mlst.Меню_загрузчика.Тип.Win9xme.ToString) : флагAlkid = False
+        End Select
+
+        Список.Items.Remove(itemNode)
+
+        КолЭл = Список.Items.Count
+        ' Renumbers the rows from 1 so the numbers stay contiguous. After removing row 2 of 3, the
+        ' rows read 1, 2.
+        For i As Integer = 1 To КолЭл
+            Список.Items(i - 1).Text = i
+        Next
+
+        Заполненность()
+        ОчисткаПолей()
+    End Sub
+    Private Sub Название_команды_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Название_команды.TextChanged
+        ЗаполненностьШапки2()
+    End Sub
+
+    ''' <summary>
+    ''' Command rows use text 100 in the path column and тип3 as the type, so they never match a
+    ''' loader type on removal.
+    ''' </summary>
+    Private Sub Добавить3_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Добавить3.Click
+        Список.Items.Add(x + 1)
+        Список.Items(x).SubItems.Add(Название_команды.Text)
+        Список.Items(x).SubItems.Add(ТС.ПолучитьТекст(100))
+        Список.Items(x).SubItems.Add(тип3)
+        x += 1
+        Заполненность()
+        ОчисткаПолей()
+    End Sub
+
+    Private Sub Удалить3_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Удалить3.Click
+
+        Dim itemNode As ListViewItem
+
+        If Список.SelectedItems.Count > 0 Then
+            itemNode = Список.SelectedItems(0)
+            x -= 1
+        Else
+            itemNode = Nothing
+        End If
+
+        Dim Switch As Boolean = True
+
+        Select Case Switch
+            Case (itemNode.SubItems(3).Text = mlst.Меню_загрузчика.Тип.Grub.ToString) : флагвиста = False
+            Case (itemNode.SubItems(3).Text = mlst.Меню_загрузчика.Тип.BOOTMGR.ToString) : флагвиста = False
+            Case (itemNode.SubItems(3).Text = mlst.Меню_загрузчика.Тип.NTLDR.ToString) : флагвиста = False
+            Case (itemNode.SubItems(3).Text = mlst.Меню_загрузчика.Тип.Win9x.ToString) : флагAlkid = False
+            Case (itemNode.SubItems(3).Text = mlst.Меню_загрузчика.Тип.Win9xme.ToString) : флагAlkid = False
+        End Select
+
+        Список.Items.Remove(itemNode)
+
+        КолЭл = Список.Items.Count
+        For i As Integer = 1 To КолЭл
+            Список.Items(i - 1).Text = i
+        Next
+
+        Заполненность()
+        ОчисткаПолей()
+    End Sub
+
+    Private Sub Список_дисков_MouseClick1(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Список_дисков.MouseClick
+
+        Заполненность()
+    End Sub
+
+    Private Sub Список_дисков_SelectedIndexChanged1(ByVal sender As Object, ByVal e As System.EventArgs) Handles Список_дисков.SelectedIndexChanged
+
+        Заполненность()
+    End Sub
+
+    Private Sub ButtonX1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button8.Click
+
+
+        СтартX()
+
+    End Sub
+
+    Private Sub ButtonX2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonX2.Click
+        ' Shows Panel1 filling the form and hides and disables the other two panels.
+        Panel1.Visible = True
+        Panel1.Enabled = True
+        Panel2.Visible = False
+        Panel3.Visible = False
+        Panel2.Enabled = False
+        Panel3.Enabled = False
+        Panel1.Dock = System.Windows.Forms.DockStyle.Fill
+    End Sub
+
+    ''' <summary>
+    ''' While checked, the theme list is locked and Button8 is enabled. The shown theme name is
+    ''' cleared on every change.
+    ''' </summary>
+    Private Sub CheckBox1_CheckedChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox1.CheckedChanged
+
+        Label15.Text = ""
+        Темочки.Enabled = Not CheckBox1.Checked
+        Button8.Enabled = CheckBox1.Checked
+
+    End Sub
+
+    Private Sub Темочки_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Темочки.Click
+
+        Dim gfxbutler As New gfxbut.gfxbutler
+        ' The theme is looked up by the list index of the first selected item.
+        Label15.Text = gfxbutler.НазваниеТемы(Темочки.SelectedItems.Item(0).Index)
+
+    End Sub
+    Private Sub Темочки_MouseDoubleClick(sender As Object, e As MouseEventArgs) Handles Темочки.MouseDoubleClick
+
+        Dim xgfx As New gfxbut.gfximg
+        ' gfx is the default form instance. It opens maximized, borderless, topmost and zoomed to
+        ' show the theme picture.
+        gfx.BackgroundImage = xgfx.ПолучитьКартинку(Темочки.SelectedItems.Item(0).Index)
+        gfx.Show()
+    End Sub
+    Private Sub Темочки_SelectedIndexChanged(sender As Object, e As System.EventArgs) Handles Темочки.SelectedIndexChanged
+        ЗаполненностьТем()
+        ' An empty selection leaves no theme, so the name label is cleared.
+        If Темочки.SelectedItems.Count = 0 Then Label15.Text = ""
+    End Sub
+
+    Private Sub ButtonX1_Click_1(sender As Object, e As System.EventArgs) Handles Button1.Click
+        Me.Close()
+    End Sub
+End Class

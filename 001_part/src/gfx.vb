@@ -1,0 +1,8 @@
+Public Class gfx
+    ''' <summary>
+    ''' Bound to DoubleClick, so a double-click closes the preview.
+    ''' </summary>
+    Private Sub gfx_MouseClick(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles MyBase.DoubleClick
+        Me.Close()
+    End Sub
+End Class
