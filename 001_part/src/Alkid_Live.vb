@@ -143,7 +143,7 @@ Public Class Windows_6_7_8
             ' totals below, so a bootmgr over the threshold is copied under its own path.
             If co.Length > 1000000 Then
                 Строка_состояния = ТС.ПолучитьТекст(5) & " " & co.Name
-                Копирование_Нескольких_Файлов(co.FullName, Replace(co.FullName, Источник_файлов_К, Приемник_файлов))
+                Копирование_Одного_Файла(co.FullName, Replace(co.FullName, Источник_файлов_К, Приемник_файлов))
             Else
                 ' The name is lower-cased so BOOTMGR and Autorun.inf match too.
                 Select Case co.Name.ToLower

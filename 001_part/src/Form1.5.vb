@@ -197,33 +197,33 @@ Partial Public Class Form1
         ' types by file length.
         For c = 1 To КоличествоЗагрузок
             Select Case ТипСистемы(c)
-                Case mlst.Меню_загрузчика.Тип.Виндовс_NT
+                Case mlst.Меню_загрузчика.Тип.WindowsNT_F
                     Размер(c) = Windows_NT.Размер_Дистрибутива(Источник(c))
-                Case mlst.Меню_загрузчика.Тип.Виндовс_RT
+                Case mlst.Меню_загрузчика.Тип.WindowsRT_F
                     Размер(c) = Windows_RT.Размер_Дистрибутива(Источник(c))
-                Case mlst.Меню_загрузчика.Тип.Виндовс_NT_ISO
+                Case mlst.Меню_загрузчика.Тип.WindowsNT_ISO
                     Размер(c) = My.Computer.FileSystem.GetFileInfo(Источник(c)).Length
-                Case mlst.Меню_загрузчика.Тип.Виндовс_RT_ISO
+                Case mlst.Меню_загрузчика.Тип.WindowsRT_ISO
                     Размер(c) = My.Computer.FileSystem.GetFileInfo(Источник(c)).Length
-                Case mlst.Меню_загрузчика.Тип.Кубик
+                Case mlst.Меню_загрузчика.Тип.WindowsNT_UDF
                     Размер(c) = My.Computer.FileSystem.GetFileInfo(Источник(c)).Length
-                Case mlst.Меню_загрузчика.Тип.KEY_cesar
+                Case mlst.Меню_загрузчика.Тип.WindowsRT_UDF
                     Размер(c) = My.Computer.FileSystem.GetFileInfo(Источник(c)).Length
-                Case mlst.Меню_загрузчика.Тип.Rescue_Live_CD
+                Case mlst.Меню_загрузчика.Тип.Live_ISO
                     Размер(c) = My.Computer.FileSystem.GetFileInfo(Источник(c)).Length
-                Case mlst.Меню_загрузчика.Тип.Alkid_Rescue
+                Case mlst.Меню_загрузчика.Тип.Live_UDF
                     Размер(c) = My.Computer.FileSystem.GetFileInfo(Источник(c)).Length
-                Case mlst.Меню_загрузчика.Тип.Alkid_Live_CD
+                Case mlst.Меню_загрузчика.Тип.Alkid_ISO
                     Размер(c) = My.Computer.FileSystem.GetFileInfo(Источник(c)).Length
-                Case mlst.Меню_загрузчика.Тип.REACT
+                Case mlst.Меню_загрузчика.Тип.Alkid_UDF
                     Размер(c) = My.Computer.FileSystem.GetFileInfo(Источник(c)).Length
-                Case mlst.Меню_загрузчика.Тип.Tools
+                Case mlst.Меню_загрузчика.Тип.BuildNT
                     Размер(c) = My.Computer.FileSystem.GetFileInfo(Источник(c)).Length
-                Case mlst.Меню_загрузчика.Тип.Dr_Web
+                Case mlst.Меню_загрузчика.Тип.KRD
                     Размер(c) = My.Computer.FileSystem.GetFileInfo(Источник(c)).Length
-                Case mlst.Меню_загрузчика.Тип.Kasper_Rescue
+                Case mlst.Меню_загрузчика.Тип.Linux
                     Размер(c) = My.Computer.FileSystem.GetFileInfo(Источник(c)).Length
-                Case mlst.Меню_загрузчика.Тип.Eset_NOD32_CD
+                Case mlst.Меню_загрузчика.Тип.Eset
                     Размер(c) = My.Computer.FileSystem.GetFileInfo(Источник(c)).Length
             End Select
             ОбщийРазмерФайлов = ОбщийРазмерФайлов + Размер(c)
@@ -241,13 +241,13 @@ Partial Public Class Form1
             ' comparison throw.
             Select Case Grub
                 Case 1
-                    МенюЗагрузчика.Создание_файлов_загрузчика(Приемник, ААА, фон, mlst.Меню_загрузчика.Версия.Grub)
+                    МенюЗагрузчика.Создание_файлов_загрузчика(Приемник, ААА, фон, mlst.Меню_загрузчика.Версия.v_0_4_4)
                 Case 2
-                    МенюЗагрузчика.Создание_файлов_загрузчика(Приемник, ААА, фон, mlst.Меню_загрузчика.Версия.Grub2)
+                    МенюЗагрузчика.Создание_файлов_загрузчика(Приемник, ААА, фон, mlst.Меню_загрузчика.Версия.v_0_4_5_b)
                 Case 3
-                    МенюЗагрузчика.Создание_файлов_загрузчика(Приемник, ААА, фон, mlst.Меню_загрузчика.Версия.Boot)
+                    МенюЗагрузчика.Создание_файлов_загрузчика(Приемник, ААА, фон, mlst.Меню_загрузчика.Версия.v_0_4_6_a)
                 Case Else
-                    МенюЗагрузчика.Создание_файлов_загрузчика(Приемник, ААА, фон, mlst.Меню_загрузчика.Версия.Boot)
+                    МенюЗагрузчика.Создание_файлов_загрузчика(Приемник, ААА, фон, mlst.Меню_загрузчика.Версия.v_0_4_6_a)
             End Select
             Строка_общего_состояния = ТС.ПолучитьТекст(50)
             ' This second pass runs only after the space check. Each item gets a folder named
@@ -256,17 +256,17 @@ Partial Public Class Form1
             ' the items in the same order.
             For c = 1 To КоличествоЗагрузок
                 Select Case ТипСистемы(c)
-                    Case mlst.Меню_загрузчика.Тип.Виндовс_NT
+                    Case mlst.Меню_загрузчика.Тип.WindowsNT_F
                         Строка_общего_состояния = c & ". " & ТС.ПолучитьТекст(80)
                         Windows_NT.Создание_Windows_ИзПапки(Источник(c), Приемник, c)
                         ЖурналФлешки.СозданиеМеню(c, ТипСистемы(c).ToString(), НаименованиеПункта(c), c, МенюЗагрузчика.Создание_текста_меню(ТипСистемы(c), НаименованиеПункта(c), c), "Folder")
                     ' This type is logged with "several" in place of the item number, as are
                     ' Виндовс_RT_ISO, KEY_cesar, Alkid_Live_CD and REACT.
-                    Case mlst.Меню_загрузчика.Тип.Виндовс_RT
+                    Case mlst.Меню_загрузчика.Тип.WindowsRT_F
                         Строка_общего_состояния = c & ". " & ТС.ПолучитьТекст(81)
                         Windows_RT.Создание_W7_ИзПапки(Источник(c), Приемник, c)
                         ЖурналФлешки.СозданиеМеню(c, ТипСистемы(c).ToString(), НаименованиеПункта(c), "several", МенюЗагрузчика.Создание_текста_меню(ТипСистемы(c), НаименованиеПункта(c), c), "Folder")
-                    Case mlst.Меню_загрузчика.Тип.Dr_Web
+                    Case mlst.Меню_загрузчика.Тип.KRD
                         Строка_общего_состояния = c & ". " & ТС.ПолучитьТекст(82) & " " & c
                         Строка_состояния = ТС.ПолучитьТекст(51) & " " & My.Computer.FileSystem.GetFileInfo(Источник(c)).Name
                         ОбщийРазмерДистрибутива = Размер(c)
@@ -274,7 +274,7 @@ Partial Public Class Form1
                         My.Computer.FileSystem.CreateDirectory(Приемник & c)
                         Копирование_Одного_Файла(Источник(c), Приемник & c & "\rescue.iso")
                         ЖурналФлешки.СозданиеМеню(c, ТипСистемы(c).ToString(), НаименованиеПункта(c), c, МенюЗагрузчика.Создание_текста_меню(ТипСистемы(c), НаименованиеПункта(c), c), "ISO")
-                    Case mlst.Меню_загрузчика.Тип.Eset_NOD32_CD
+                    Case mlst.Меню_загрузчика.Тип.Eset
                         Строка_общего_состояния = c & ". Копирование файлов образа ESET NOD32 " & c
                         Строка_состояния = ТС.ПолучитьТекст(51) & " " & My.Computer.FileSystem.GetFileInfo(Источник(c)).Name
                         ОбщийРазмерДистрибутива = Размер(c)
@@ -282,7 +282,7 @@ Partial Public Class Form1
                         My.Computer.FileSystem.CreateDirectory(Приемник & c)
                         Копирование_Одного_Файла(Источник(c), Приемник & c & "\eset_sysrescue.iso")
                         ЖурналФлешки.СозданиеМеню(c, ТипСистемы(c).ToString(), НаименованиеПункта(c), c, МенюЗагрузчика.Создание_текста_меню(ТипСистемы(c), НаименованиеПункта(c), c), "ISO")
-                    Case mlst.Меню_загрузчика.Тип.Kasper_Rescue
+                    Case mlst.Меню_загрузчика.Тип.Linux
                         Строка_общего_состояния = c & ". " & ТС.ПолучитьТекст(83) & " " & c
                         Строка_состояния = ТС.ПолучитьТекст(51) & " " & My.Computer.FileSystem.GetFileInfo(Источник(c)).Name
                         ОбщийРазмерДистрибутива = Размер(c)
@@ -290,7 +290,7 @@ Partial Public Class Form1
                         My.Computer.FileSystem.CreateDirectory(Приемник & c)
                         Копирование_Одного_Файла(Источник(c), Приемник & c & "\linux.iso")
                         ЖурналФлешки.СозданиеМеню(c, ТипСистемы(c).ToString(), НаименованиеПункта(c), c, МенюЗагрузчика.Создание_текста_меню(ТипСистемы(c), НаименованиеПункта(c), c), "ISO")
-                    Case mlst.Меню_загрузчика.Тип.Rescue_Live_CD
+                    Case mlst.Меню_загрузчика.Тип.Live_ISO
                         Строка_общего_состояния = c & ". " & ТС.ПолучитьТекст(83) & " " & My.Computer.FileSystem.GetFileInfo(Источник(c)).Name
                         Строка_состояния = ТС.ПолучитьТекст(51) & " " & My.Computer.FileSystem.GetFileInfo(Источник(c)).Name
                         ОбщийРазмерДистрибутива = Размер(c)
@@ -298,17 +298,17 @@ Partial Public Class Form1
                         My.Computer.FileSystem.CreateDirectory(Приемник & c)
                         Копирование_Одного_Файла(Источник(c), Приемник & c & "\liveCD.iso")
                         ЖурналФлешки.СозданиеМеню(c, ТипСистемы(c).ToString(), НаименованиеПункта(c), c, МенюЗагрузчика.Создание_текста_меню(ТипСистемы(c), НаименованиеПункта(c), c), "ISO")
-                    Case mlst.Меню_загрузчика.Тип.Виндовс_NT_ISO
+                    Case mlst.Меню_загрузчика.Тип.WindowsNT_ISO
                         Строка_общего_состояния = c & ". " & ТС.ПолучитьТекст(84) & " " & My.Computer.FileSystem.GetFileInfo(Источник(c)).Name
                         Windows_NT.Создание_Windows_ИзISO(Источник(c), Приемник, c)
                         ЖурналФлешки.СозданиеМеню(c, ТипСистемы(c).ToString(), НаименованиеПункта(c), c, МенюЗагрузчика.Создание_текста_меню(ТипСистемы(c), НаименованиеПункта(c), c), "ISO")
-                    Case mlst.Меню_загрузчика.Тип.Виндовс_RT_ISO
+                    Case mlst.Меню_загрузчика.Тип.WindowsRT_ISO
                         Строка_общего_состояния = c & ". " & ТС.ПолучитьТекст(85) & " " & My.Computer.FileSystem.GetFileInfo(Источник(c)).Name
                         Windows_RT.Создание_W7_ИзISO(Источник(c), Приемник, c)
                         ЖурналФлешки.СозданиеМеню(c, ТипСистемы(c).ToString(), НаименованиеПункта(c), "several", МенюЗагрузчика.Создание_текста_меню(ТипСистемы(c), НаименованиеПункта(c), c), "ISO")
                     ' The image is copied whole as liveCD.iso, the same name Rescue_Live_CD uses,
                     ' but it is logged as UDF.
-                    Case mlst.Меню_загрузчика.Тип.Alkid_Rescue
+                    Case mlst.Меню_загрузчика.Тип.Live_UDF
                         Строка_общего_состояния = c & ". " & ТС.ПолучитьТекст(81) & " " & My.Computer.FileSystem.GetFileInfo(Источник(c)).Name
                         Строка_состояния = ТС.ПолучитьТекст(51) & " " & My.Computer.FileSystem.GetFileInfo(Источник(c)).Name
                         ОбщийРазмерДистрибутива = Размер(c)
@@ -316,23 +316,23 @@ Partial Public Class Form1
                         My.Computer.FileSystem.CreateDirectory(Приемник & c)
                         Копирование_Одного_Файла(Источник(c), Приемник & c & "\liveCD.iso")
                         ЖурналФлешки.СозданиеМеню(c, ТипСистемы(c).ToString(), НаименованиеПункта(c), c, МенюЗагрузчика.Создание_текста_меню(ТипСистемы(c), НаименованиеПункта(c), c), "UDF")
-                    Case mlst.Меню_загрузчика.Тип.Кубик
+                    Case mlst.Меню_загрузчика.Тип.WindowsNT_UDF
                         Строка_общего_состояния = c & ". " & ТС.ПолучитьТекст(84) & " " & My.Computer.FileSystem.GetFileInfo(Источник(c)).Name
                         Windows_NT.Создание_Windows_ИзUDF(Источник(c), Приемник, c)
                         ЖурналФлешки.СозданиеМеню(c, ТипСистемы(c).ToString(), НаименованиеПункта(c), c, МенюЗагрузчика.Создание_текста_меню(ТипСистемы(c), НаименованиеПункта(c), c), "UDF")
-                    Case mlst.Меню_загрузчика.Тип.KEY_cesar
+                    Case mlst.Меню_загрузчика.Тип.WindowsRT_UDF
                         Строка_общего_состояния = c & ". " & ТС.ПолучитьТекст(85) & " " & My.Computer.FileSystem.GetFileInfo(Источник(c)).Name
                         Windows_RT.Создание_W7_ИзUDF(Источник(c), Приемник, c)
                         ЖурналФлешки.СозданиеМеню(c, ТипСистемы(c).ToString(), НаименованиеПункта(c), "several", МенюЗагрузчика.Создание_текста_меню(ТипСистемы(c), НаименованиеПункта(c), c), "UDF")
-                    Case mlst.Меню_загрузчика.Тип.Alkid_Live_CD
+                    Case mlst.Меню_загрузчика.Тип.Alkid_ISO
                         Строка_общего_состояния = c & ". " & ТС.ПолучитьТекст(87)
                         Alkid_Live.Создание_Alkid_ИзISO(Источник(c), Приемник, c)
                         ЖурналФлешки.СозданиеМеню(c, ТипСистемы(c).ToString(), НаименованиеПункта(c), "several", МенюЗагрузчика.Создание_текста_меню(ТипСистемы(c), НаименованиеПункта(c), c), "ISO")
-                    Case mlst.Меню_загрузчика.Тип.REACT
+                    Case mlst.Меню_загрузчика.Тип.Alkid_UDF
                         Строка_общего_состояния = c & ". " & ТС.ПолучитьТекст(88)
                         Alkid_Live.Создание_Alkid_ИзUDF(Источник(c), Приемник, c)
                         ЖурналФлешки.СозданиеМеню(c, ТипСистемы(c).ToString(), НаименованиеПункта(c), "several", МенюЗагрузчика.Создание_текста_меню(ТипСистемы(c), НаименованиеПункта(c), c), "UDF")
-                    Case mlst.Меню_загрузчика.Тип.Tools
+                    Case mlst.Меню_загрузчика.Тип.BuildNT
                         Строка_общего_состояния = c & ". " & ТС.ПолучитьТекст(81)
                         Строка_состояния = ТС.ПолучитьТекст(51) & " " & My.Computer.FileSystem.GetFileInfo(Источник(c)).Name
                         ОбщийРазмерДистрибутива = Размер(c)

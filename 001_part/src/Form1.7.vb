@@ -24,23 +24,23 @@ Partial Public Class Form1
 
         Select Case Switch
             ' A Loader image is always refused, whatever the list holds.
-            Case тип2 = mlst.Меню_загрузчика.Тип.Loader.ToString
+            Case тип2 = mlst.Меню_загрузчика.Тип.Нет.ToString
                 Путь_к_образу.Text = ""
                 Название_образа.Text = ""
                 MsgBox(ТС.ПолучитьТекст(96), vbCritical)
-            Case (флагвиста And тип2 = mlst.Меню_загрузчика.Тип.BOOTMGR.ToString)
+            Case (флагвиста And тип2 = mlst.Меню_загрузчика.Тип.WindowsRT_ISO.ToString)
                 Путь_к_образу.Text = ""
                 Название_образа.Text = ""
                 MsgBox(ТС.ПолучитьТекст(95), vbCritical)
-            Case (флагвиста And тип2 = mlst.Меню_загрузчика.Тип.NTLDR.ToString)
+            Case (флагвиста And тип2 = mlst.Меню_загрузчика.Тип.WindowsRT_UDF.ToString)
                 Путь_к_образу.Text = ""
                 Название_образа.Text = ""
                 MsgBox(ТС.ПолучитьТекст(95), vbCritical)
-            Case (флагAlkid And тип2 = mlst.Меню_загрузчика.Тип.Win9x.ToString)
+            Case (флагAlkid And тип2 = mlst.Меню_загрузчика.Тип.Alkid_ISO.ToString)
                 Путь_к_образу.Text = ""
                 Название_образа.Text = ""
                 MsgBox(ТС.ПолучитьТекст(98), vbCritical)
-            Case (флагAlkid And тип2 = mlst.Меню_загрузчика.Тип.Win9xme.ToString)
+            Case (флагAlkid And тип2 = mlst.Меню_загрузчика.Тип.Alkid_UDF.ToString)
                 Путь_к_образу.Text = ""
                 Название_образа.Text = ""
                 MsgBox(ТС.ПолучитьТекст(98), vbCritical)
@@ -50,22 +50,22 @@ Partial Public Class Form1
     Private Sub Добавить2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Добавить2.Click
         ' Once set, these flags make Обзор_образа_Click refuse later images of the same group.
         ' BOOTMGR and NTLDR share one flag, and Win9x and Win9xme share the other.
-        Dim Switch As Boolean = тип2 = mlst.Меню_загрузчика.Тип.BOOTMGR.ToString
+        Dim Switch As Boolean = тип2 = mlst.Меню_загрузчика.Тип.WindowsRT_ISO.ToString
         If Switch Then
             флагвиста = True
         End If
 
-        Switch = тип2 = mlst.Меню_загрузчика.Тип.NTLDR.ToString
+        Switch = тип2 = mlst.Меню_загрузчика.Тип.WindowsRT_UDF.ToString
         If Switch Then
             флагвиста = True
         End If
 
-        Switch = тип2 = mlst.Меню_загрузчика.Тип.Win9x.ToString
+        Switch = тип2 = mlst.Меню_загрузчика.Тип.Alkid_ISO.ToString
         If Switch Then
             флагAlkid = True
         End If
 
-        Switch = тип2 = mlst.Меню_загрузчика.Тип.Win9xme.ToString
+        Switch = тип2 = mlst.Меню_загрузчика.Тип.Alkid_UDF.ToString
         If Switch Then
             флагAlkid = True
         End If
@@ -99,11 +99,11 @@ Partial Public Class Form1
         Select Case Switch
             ' Column 3 holds the type name. Removing its entry clears the matching flag, so that
             ' type can be added again. Grub also clears флагвиста.
-            Case (itemNode.SubItems(3).Text = mlst.Меню_загрузчика.Тип.Grub.ToString) : флагвиста = False
-            Case (itemNode.SubItems(3).Text = mlst.Меню_загрузчика.Тип.BOOTMGR.ToString) : флагвиста = False
-            Case (itemNode.SubItems(3).Text = mlst.Меню_загрузчика.Тип.NTLDR.ToString) : флагвиста = False
-            Case (itemNode.SubItems(3).Text = mlst.Меню_загрузчика.Тип.Win9x.ToString) : флагAlkid = False
-            Case (itemNode.SubItems(3).Text = mlst.Меню_загрузчика.Тип.Win9xme.ToString) : флагAlkid = False
+            Case (itemNode.SubItems(3).Text = mlst.Меню_загрузчика.Тип.WindowsRT_F.ToString) : флагвиста = False
+            Case (itemNode.SubItems(3).Text = mlst.Меню_загрузчика.Тип.WindowsRT_ISO.ToString) : флагвиста = False
+            Case (itemNode.SubItems(3).Text = mlst.Меню_загрузчика.Тип.WindowsRT_UDF.ToString) : флагвиста = False
+            Case (itemNode.SubItems(3).Text = mlst.Меню_загрузчика.Тип.Alkid_ISO.ToString) : флагAlkid = False
+            Case (itemNode.SubItems(3).Text = mlst.Меню_загрузчика.Тип.Alkid_UDF.ToString) : флагAlkid = False
         End Select
 
         Список.Items.Remove(itemNode)
@@ -150,11 +150,11 @@ Partial Public Class Form1
         Dim Switch As Boolean = True
 
         Select Case Switch
-            Case (itemNode.SubItems(3).Text = mlst.Меню_загрузчика.Тип.Grub.ToString) : флагвиста = False
-            Case (itemNode.SubItems(3).Text = mlst.Меню_загрузчика.Тип.BOOTMGR.ToString) : флагвиста = False
-            Case (itemNode.SubItems(3).Text = mlst.Меню_загрузчика.Тип.NTLDR.ToString) : флагвиста = False
-            Case (itemNode.SubItems(3).Text = mlst.Меню_загрузчика.Тип.Win9x.ToString) : флагAlkid = False
-            Case (itemNode.SubItems(3).Text = mlst.Меню_загрузчика.Тип.Win9xme.ToString) : флагAlkid = False
+            Case (itemNode.SubItems(3).Text = mlst.Меню_загрузчика.Тип.WindowsRT_F.ToString) : флагвиста = False
+            Case (itemNode.SubItems(3).Text = mlst.Меню_загрузчика.Тип.WindowsRT_ISO.ToString) : флагвиста = False
+            Case (itemNode.SubItems(3).Text = mlst.Меню_загрузчика.Тип.WindowsRT_UDF.ToString) : флагвиста = False
+            Case (itemNode.SubItems(3).Text = mlst.Меню_загрузчика.Тип.Alkid_ISO.ToString) : флагAlkid = False
+            Case (itemNode.SubItems(3).Text = mlst.Меню_загрузчика.Тип.Alkid_UDF.ToString) : флагAlkid = False
         End Select
 
         Список.Items.Remove(itemNode)

@@ -74,17 +74,17 @@ Partial Public Class Form1
                 ' Column 3 holds the entry type. Removing an entry of a listed type clears that
                 ' type's flag, and any other type leaves the flags unchanged. An item with fewer
                 ' than four columns throws here.
-                If M.SubItems(3).Text = "WindowsRT" Then
+                If M.SubItems(3).Text = "WindowsRT_F" Then
                     флагвиста = False
-                ElseIf M.SubItems(3).Text = "WindowsRT ISO" Then
+                ElseIf M.SubItems(3).Text = "WindowsRT_ISO" Then
                     флагвиста = False
-                ElseIf M.SubItems(3).Text = "WindowsRT UDF" Then
+                ElseIf M.SubItems(3).Text = "WindowsRT_UDF" Then
                     флагвиста = False
                 ElseIf M.SubItems(3).Text = "KRD" Then
                     флагKRD = False
-                ElseIf M.SubItems(3).Text = "Alkid ISO" Then
+                ElseIf M.SubItems(3).Text = "Alkid_ISO" Then
                     флагAlkid = False
-                ElseIf M.SubItems(3).Text = "Alkid UDF" Then
+                ElseIf M.SubItems(3).Text = "Alkid_UDF" Then
                     флагAlkid = False
 
                 End If

@@ -253,19 +253,19 @@ Partial Public Class Form1
 
     Private Sub Запуск_HDD_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Запуск_HDD.Click
         Название_команды.Text = ТС.ПолучитьТекст(101)
-        тип3 = mlst.Меню_загрузчика.Тип.Text.ToString
+        тип3 = mlst.Меню_загрузчика.Тип.Hard_Disk.ToString
         ОчисткаВыделения()
         Запуск_HDD.BackColor = Color.LightSkyBlue
     End Sub
     Private Sub Запуск_CD_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Запуск_CD.Click
         Название_команды.Text = ТС.ПолучитьТекст(46)
-        тип3 = mlst.Меню_загрузчика.Тип.Text_CD.ToString
+        тип3 = mlst.Меню_загрузчика.Тип.CD_DVD.ToString
         ОчисткаВыделения()
         Запуск_CD.BackColor = Color.LightSkyBlue
     End Sub
     Private Sub Консоль_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Консоль.Click
         Название_команды.Text = ТС.ПолучитьТекст(47)
-        тип3 = mlst.Меню_загрузчика.Тип.CLI.ToString
+        тип3 = mlst.Меню_загрузчика.Тип.Command_Line.ToString
         ОчисткаВыделения()
         Консоль.BackColor = Color.LightSkyBlue
     End Sub
@@ -277,14 +277,14 @@ Partial Public Class Form1
     End Sub
     Private Sub Выключение_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Выключение.Click
         Название_команды.Text = ТС.ПолучитьТекст(40)
-        тип3 = mlst.Меню_загрузчика.Тип.Shutdown.ToString
+        тип3 = mlst.Меню_загрузчика.Тип.OFF.ToString
         ОчисткаВыделения()
         Выключение.BackColor = Color.LightSkyBlue
     End Sub
 
     Private Sub Добавить1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Добавить1.Click
         ' Marks a Vista-family entry as present, so drops and folder picks refuse a second one.
-        If тип1 = mlst.Меню_загрузчика.Тип.Windows_Vista.ToString Then
+        If тип1 = mlst.Меню_загрузчика.Тип.WindowsRT_F.ToString Then
             флагвиста = True
         End If
         Список.Items.Add(x + 1)
@@ -313,9 +313,9 @@ Partial Public Class Form1
 
         ' Clearing the family flag allows another entry of that family to be added.
         Select Case True
-            Case Элемент.SubItems(3).Text = mlst.Меню_загрузчика.Тип.Windows_Vista.ToString
+            Case Элемент.SubItems(3).Text = mlst.Меню_загрузчика.Тип.WindowsRT_F.ToString
                 флагвиста = False
-            Case Элемент.SubItems(3).Text = mlst.Меню_загрузчика.Тип.WindowsRT.ToString
+            Case Элемент.SubItems(3).Text = mlst.Меню_загрузчика.Тип.WindowsRT_ISO.ToString
                 флагвиста = False
             Case Элемент.SubItems(3).Text = mlst.Меню_загрузчика.Тип.WindowsRT_UDF.ToString
                 флагвиста = False
@@ -360,9 +360,9 @@ Partial Public Class Form1
         ' A directory goes to folder detection and anything else to image detection. The same test
         ' is repeated when choosing the name.
         If My.Computer.FileSystem.GetDirectoryInfo(s(0).ToUpper).Exists Then
-            тип = Тип_дистрибутива.ТипСистемы_Папка(s(0).ToString)
+            тип = Тип_дистрибутива.ТипСистемы_Папка(s(0).ToString).ToString
         Else
-            тип = Тип_дистрибутива.ТипСистемы_Образ(s(0).ToString)
+            тип = Тип_дистрибутива.ТипСистемы_Образ(s(0).ToString).ToString
         End If
 
         ' Select Case True runs only the first matching case. Every rejection clears the fields
@@ -370,19 +370,19 @@ Partial Public Class Form1
         ' flags unchanged.
         Select Case True
 
-            Case тип = ТС.ПолучитьТекст(93)
+            Case тип = "Нет"
                 Путь_к_образу.Text = ""
                 Название_образа.Text = ""
                 MsgBox(ТС.ПолучитьТекст(96), MsgBoxStyle.Critical)
                 Exit Sub
 
-            Case флагвиста And тип = "WindowsRT ISO"
+            Case флагвиста And тип = "WindowsRT_ISO"
                 Путь_к_образу.Text = ""
                 Название_образа.Text = ""
                 MsgBox(ТС.ПолучитьТекст(95), MsgBoxStyle.Critical)
                 Exit Sub
 
-            Case флагвиста And тип = "WindowsRT UDF"
+            Case флагвиста And тип = "WindowsRT_UDF"
                 Путь_к_образу.Text = ""
                 Название_образа.Text = ""
                 MsgBox(ТС.ПолучитьТекст(95), MsgBoxStyle.Critical)
@@ -394,24 +394,24 @@ Partial Public Class Form1
                 MsgBox(ТС.ПолучитьТекст(97), MsgBoxStyle.Critical)
                 Exit Sub
 
-            Case флагAlkid And тип = "Alkid ISO"
+            Case флагAlkid And тип = "Alkid_ISO"
                 Путь_к_образу.Text = ""
                 Название_образа.Text = ""
                 MsgBox(ТС.ПолучитьТекст(98), MsgBoxStyle.Critical)
                 Exit Sub
 
-            Case флагAlkid And тип = "Alkid UDF"
+            Case флагAlkid And тип = "Alkid_UDF"
                 Путь_к_образу.Text = ""
                 Название_образа.Text = ""
                 MsgBox(ТС.ПолучитьТекст(98), MsgBoxStyle.Critical)
                 Exit Sub
-            Case тип = ТС.ПолучитьТекст(2)
+            Case тип = "Нет"
                 Путь_к_образу.Text = ""
                 Название_папки.Text = ""
                 MsgBox(ТС.ПолучитьТекст(94), MsgBoxStyle.Critical)
                 Exit Sub
 
-            Case флагвиста And тип = "WindowsRT"
+            Case флагвиста And тип = "WindowsRT_F"
                 Путь_к_образу.Text = ""
                 Название_папки.Text = ""
                 MsgBox(ТС.ПолучитьТекст(95), MsgBoxStyle.Critical)
@@ -420,12 +420,12 @@ Partial Public Class Form1
 
         ' Family flags are raised only after all checks pass. Later drops of the same family are
         ' then refused.
-        If тип = "WindowsRT ISO" Then флагвиста = True
-        If тип = "WindowsRT UDF" Then флагвиста = True
+        If тип = "WindowsRT_ISO" Then флагвиста = True
+        If тип = "WindowsRT_UDF" Then флагвиста = True
         If тип = "KRD" Then флагKRD = True
-        If тип = "Alkid ISO" Then флагAlkid = True
-        If тип = "Alkid UDF" Then флагAlkid = True
-        If тип = "WindowsRT" Then флагвиста = True
+        If тип = "Alkid_ISO" Then флагAlkid = True
+        If тип = "Alkid_UDF" Then флагAlkid = True
+        If тип = "WindowsRT_F" Then флагвиста = True
 
 
         Список.Items.Add(x + 1)
@@ -493,13 +493,13 @@ Partial Public Class Form1
 
         Select Case True
             ' A packed folder is refused outright, whatever entries are already present.
-            Case тип1 = mlst.Меню_загрузчика.Тип.Packed.ToString
+            Case тип1 = mlst.Меню_загрузчика.Тип.Нет.ToString
                 Путь_к_образу.Text = ""
                 Название_папки.Text = ""
                 MsgBox(ТС.ПолучитьТекст(94), MsgBoxStyle.Critical)
                 Exit Sub
 
-            Case флагвиста And тип1 = mlst.Меню_загрузчика.Тип.Windows_Vista.ToString
+            Case флагвиста And тип1 = mlst.Меню_загрузчика.Тип.WindowsRT_F.ToString
                 Путь_к_образу.Text = ""
                 Название_папки.Text = ""
                 MsgBox(ТС.ПолучитьТекст(95), MsgBoxStyle.Critical)

@@ -79,11 +79,11 @@ Public Class ТипДистрибутива
         Dim НазваниеWindows_Файл_1 As Boolean = My.Computer.FileSystem.FileExists(Источник_дистрибутива & "\sources\install.wim")
         '============================Windows XP
         If (WinXP_Файл_1 And WinXP_Файл_3 And WinXP_Файл_4 And WinXP_Файл_5) = True Then
-            Return Тип.WindowsXP
+            Return Тип.WindowsNT_F
         ElseIf (WinVista_Файл And WindowsPE_Файл And НазваниеWindows_Файл_1) = True Then
-            Return Тип.WindowsPE
+            Return Тип.WindowsRT_F
         Else
-            Return Тип.Другое
+            Return Тип.Нет
         End If
     End Function
 
@@ -308,28 +308,28 @@ Public Class ТипДистрибутива
             Dim Eset As Boolean = UDF.Exists("\sysrescue\base\004-eset.lzm")
             Dim Boot_files As Boolean = UDF.FileExists("\boot\isolinux\isolinux.bin")
 
-            ' The UDF branch returns AlkidLive, while the ISO branch returns AlkidLiveCD.
+            ' The UDF branch returns Alkid_UDF, while the ISO branch returns Alkid_ISO.
             If (WinXP_Файл_1tm And WinXP_Файл_3tm And Получить_битность And Program_AlkidLiveCD) = True Then
-                Return Тип.AlkidLive
+                Return Тип.Alkid_UDF
             ElseIf (WinXP_Файл_1 And WinXP_Файл_3 And WinXP_Файл_4 And WinXP_Файл_5) = True Then
-                Return Тип.WindowsXP_UDF
+                Return Тип.WindowsNT_UDF
             ElseIf WinXP_Файл_1 = True Then
-                Return Тип.WindowsLive
+                Return Тип.BuildNT
             ElseIf (WinVista_Файл And WindowsPE_Файл And НазваниеWindows_Файл) = True Then
-                Return Тип.WindowsPE_UDF
+                Return Тип.WindowsRT_UDF
             ElseIf Kasper = True Then
-                Return Тип.Kasper
+                Return Тип.KRD
             ElseIf Eset = True Then
                 Return Тип.Eset
             ElseIf Boot_files = True Then
-                ' isolinux.bin is tested before HasBootImage, so isolinux-based discs get PauFil
+                ' isolinux.bin is tested before HasBootImage, so isolinux-based discs get Linux
                 ' rather than the generic live type.
-                Return Тип.PauFil
+                Return Тип.Linux
             ElseIf isoLiveCD = True Then
-                ' A bootable UDF image that matched nothing else is typed as TinyCoreLinux_UDF.
-                Return Тип.TinyCoreLinux_UDF
+                ' A bootable UDF image that matched nothing else is typed as Live_UDF.
+                Return Тип.Live_UDF
             Else
-                Return Тип.Другое
+                Return Тип.Нет
             End If
         Else
             Dim ISO As New CDReader(Entre, True)
@@ -364,24 +364,24 @@ Public Class ТипДистрибутива
             Dim Boot_files As Boolean = ISO.FileExists("\boot\isolinux\isolinux.bin")
 
             If (WinXP_Файл_1tm And WinXP_Файл_3tm And Получить_битность And Program_AlkidLiveCD) = True Then
-                Return Тип.AlkidLiveCD
+                Return Тип.Alkid_ISO
             ElseIf (WinXP_Файл_1 And WinXP_Файл_3 And WinXP_Файл_4 And WinXP_Файл_5) = True Then
-                Return Тип.WindowsXP_ISO
+                Return Тип.WindowsNT_ISO
             ElseIf WinXP_Файл_1 = True Then
-                Return Тип.WindowsLive
+                Return Тип.BuildNT
             ElseIf (WinVista_Файл And WindowsPE_Файл And НазваниеWindows_Файл) = True Then
-                Return Тип.WindowsPE_ISO
+                Return Тип.WindowsRT_ISO
             ElseIf Kasper = True Then
-                Return Тип.Kasper
+                Return Тип.KRD
             ElseIf Eset = True Then
                 Return Тип.Eset
             ElseIf Boot_files = True Then
-                Return Тип.PauFil
+                Return Тип.Linux
             ElseIf isoLiveCD = True Then
-                ' A bootable ISO that matched nothing else is typed as TinyCoreLinux.
-                Return Тип.TinyCoreLinux
+                ' A bootable ISO that matched nothing else is typed as Live_ISO.
+                Return Тип.Live_ISO
             Else
-                Return Тип.Другое
+                Return Тип.Нет
             End If
         End If
     End Function

@@ -1,0 +1,115 @@
+Imports System.Reflection
+Imports System.Threading
+Imports DiscUtils.Iso9660
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>What the tests share: test data, Form1's private members, message boxes.</summary>
+Module Помощь
+    Public Const Ключ As String = "HKEY_CURRENT_USER\Software\valvivia\boutler_v2\SETTINGS"
+
+    Function НоваяПапка() As String
+        Dim Путь As String = Path.Combine(Path.GetTempPath(), "boutler-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(Путь)
+        Return Путь & Path.DirectorySeparatorChar
+    End Function
+
+    Sub Файл(ByVal Путь As String, ByVal Текст As String)
+        Directory.CreateDirectory(Path.GetDirectoryName(Путь))
+        File.WriteAllText(Путь, Текст)
+    End Sub
+
+    ''' <summary>An XP setup tree: i386 with TXTSETUP.SIF, SETUPLDR.BIN, NTDETECT.COM, NTDLL.DLL.</summary>
+    Function ПапкаXP() As String
+        Dim Папка As String = НоваяПапка()
+        Файл(Папка & "i386/TXTSETUP.SIF", "[Strings]" & vbCrLf & "productname = ""Windows XP Professional""" & vbCrLf & "[SetupData]" & vbCrLf & "SetupSourcePath = ""\""" & vbCrLf & "ProductType = 0" & vbCrLf)
+        For Each Имя As String In {"SETUPLDR.BIN", "NTDETECT.COM", "NTDLL.DLL", "setup.ex_"}
+            Файл(Папка & "i386/" & Имя, Имя)
+        Next
+        Return Папка
+    End Function
+
+    ''' <summary>A Vista-or-later setup tree whose sources\install.wim is a real WIM named Имя.</summary>
+    Function ПапкаVista(ByVal Имя As String) As String
+        Dim Папка As String = НоваяПапка()
+        Файл(Папка & "boot/BCD", "bcd")
+        Файл(Папка & "bootmgr", "bootmgr")
+        Файл(Папка & "sources/boot.wim", "boot")
+        Dim Содержимое As String = НоваяПапка()
+        Файл(Содержимое & "readme.txt", "image")
+        Dim Процесс As Process = Process.Start(New ProcessStartInfo("wimcapture", """" & Содержимое & """ """ & Папка & "sources/install.wim"" """ & Имя & """") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Процесс.StandardOutput.ReadToEnd()
+        Процесс.WaitForExit()
+        Assert.Equal(0, Процесс.ExitCode)
+        Return Папка
+    End Function
+
+    ''' <summary>An ISO image of a folder tree, made by DiscUtils' CDBuilder, bootable when asked.</summary>
+    Function Образ(ByVal Папка As String, Optional ByVal Загрузочный As Boolean = False) As String
+        Dim Построитель As New CDBuilder With {.UseJoliet = True, .VolumeIdentifier = "TEST"}
+        For Each Путь As String In Directory.GetFiles(Папка, "*", SearchOption.AllDirectories)
+            Построитель.AddFile(Путь.Substring(Папка.Length).Replace("/", "\"), Путь)
+        Next
+        If Загрузочный Then Построитель.SetBootImage(New MemoryStream(New Byte(2047) {}), BootDeviceEmulation.NoEmulation, 0)
+        Dim Файл As String = Папка.TrimEnd(Path.DirectorySeparatorChar) & ".iso"
+        Построитель.Build(Файл)
+        Return Файл
+    End Function
+
+    Function Поле(ByVal Объект As Object, ByVal Имя As String) As Object
+        Return Объект.GetType().GetField(Имя, BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.Public).GetValue(Объект)
+    End Function
+
+    Sub Задать(ByVal Объект As Object, ByVal Имя As String, ByVal Значение As Object)
+        Объект.GetType().GetField(Имя, BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.Public).SetValue(Объект, Значение)
+    End Sub
+
+    Sub Вызвать(ByVal Объект As Object, ByVal Имя As String, ParamArray ByVal Аргументы As Object())
+        If Аргументы.Length = 0 Then Аргументы = {Nothing, EventArgs.Empty}
+        Объект.GetType().GetMethod(Имя, BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.Public).Invoke(Объект, Аргументы)
+    End Sub
+
+    ''' <summary>Drops a file or folder on the boot list.</summary>
+    Sub Бросить(ByVal Форма As Бутлер.Form1, ByVal Путь As String)
+        Dim Данные As New DataObject(DataFormats.FileDrop, New String() {Путь.TrimEnd(Path.DirectorySeparatorChar)})
+        Вызвать(Форма, "Список_DragDrop1", Nothing, New DragEventArgs(Данные, 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
+    End Sub
+
+    ''' <summary>A fresh main form, made the way the program makes it, with the settings given.</summary>
+    Function НоваяФорма(Optional ByVal SelectTheme As Boolean = False, Optional ByVal ShowDrive As Boolean = False) As Бутлер.Form1
+        Microsoft.Win32.Registry.SetValue(Ключ, "SelectTheme", SelectTheme.ToString)
+        Microsoft.Win32.Registry.SetValue(Ключ, "ShowDrive", ShowDrive.ToString)
+        Microsoft.Win32.Registry.SetValue(Ключ, "Grub", "3")
+        Бутлер.My.MyProject.Forms.Form1 = Nothing
+        Dim Форма As Бутлер.Form1 = Бутлер.My.MyProject.Forms.Form1
+        Форма.Show()
+        Application.DoEvents()
+        Return Форма
+    End Function
+
+    ''' <summary>Runs Действие and closes each message box it shows; returns their texts.</summary>
+    Function Сообщения(ByVal Действие As Action) As List(Of String)
+        Dim Тексты As New List(Of String)
+        Dim Таймер As New System.Windows.Forms.Timer With {.Interval = 100}
+        AddHandler Таймер.Tick, Sub()
+                                    For Each Окно As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                                        If Окно.GetType().Name = "MessageBoxForm" Then
+                                            Тексты.Add(CStr(Окно.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Окно)))
+                                            Окно.BeginInvoke(New Action(AddressOf Окно.Close))
+                                        End If
+                                    Next
+                                End Sub
+        Таймер.Start()
+        Try
+            Действие()
+            Dim Срок As Date = Date.Now.AddSeconds(2)
+            While Date.Now < Срок
+                Application.DoEvents()
+                Thread.Sleep(20)
+            End While
+        Finally
+            Таймер.Stop()
+        End Try
+        Return Тексты
+    End Function
+End Module
