@@ -1,6 +1,5 @@
 Imports System.Reflection
 Imports System.Threading
-Imports DiscUtils.Iso9660
 
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
@@ -19,11 +18,18 @@ Module Помощь
         File.WriteAllText(Путь, Текст)
     End Sub
 
-    ''' <summary>An XP setup tree: i386 with TXTSETUP.SIF, SETUPLDR.BIN, NTDETECT.COM, NTDLL.DLL.</summary>
+    Public Const TxtSetup As String = "[Strings]" & vbCrLf & "productname = ""Windows XP Professional""" & vbCrLf & "[SetupData]" & vbCrLf & "SetupSourcePath = ""\""" & vbCrLf & "ProductType = 0" & vbCrLf
+
+    ''' <summary>
+    ''' An XP setup tree: i386 with TXTSETUP.SIF, SETUPLDR.BIN, NTDETECT.COM, NTDLL.dll. Paths are
+    ''' case-sensitive here, and mtype and WindowsNT spell these names differently: both spellings.
+    ''' </summary>
     Function ПапкаXP() As String
         Dim Папка As String = НоваяПапка()
-        Файл(Папка & "i386/TXTSETUP.SIF", "[Strings]" & vbCrLf & "productname = ""Windows XP Professional""" & vbCrLf & "[SetupData]" & vbCrLf & "SetupSourcePath = ""\""" & vbCrLf & "ProductType = 0" & vbCrLf)
-        For Each Имя As String In {"SETUPLDR.BIN", "NTDETECT.COM", "NTDLL.DLL", "setup.ex_"}
+        For Each Имя As String In {"TXTSETUP.SIF", "txtsetup.sif"}
+            Файл(Папка & "i386/" & Имя, TxtSetup)
+        Next
+        For Each Имя As String In {"SETUPLDR.BIN", "setupldr.bin", "NTDETECT.COM", "ntdetect.com", "NTDLL.dll", "setup.ex_"}
             Файл(Папка & "i386/" & Имя, Имя)
         Next
         Return Папка
@@ -44,15 +50,17 @@ Module Помощь
         Return Папка
     End Function
 
-    ''' <summary>An ISO image of a folder tree, made by DiscUtils' CDBuilder, bootable when asked.</summary>
-    Function Образ(ByVal Папка As String, Optional ByVal Загрузочный As Boolean = False) As String
-        Dim Построитель As New CDBuilder With {.UseJoliet = True, .VolumeIdentifier = "TEST"}
-        For Each Путь As String In Directory.GetFiles(Папка, "*", SearchOption.AllDirectories)
-            Построитель.AddFile(Путь.Substring(Папка.Length).Replace("/", "\"), Путь)
-        Next
-        If Загрузочный Then Построитель.SetBootImage(New MemoryStream(New Byte(2047) {}), BootDeviceEmulation.NoEmulation, 0)
+    ''' <summary>An ISO image (Joliet; UDF too when asked) of a folder tree, made by genisoimage.</summary>
+    Function Образ(ByVal Папка As String, Optional ByVal Загрузочный As Boolean = False, Optional ByVal UDF As Boolean = False) As String
         Dim Файл As String = Папка.TrimEnd(Path.DirectorySeparatorChar) & ".iso"
-        Построитель.Build(Файл)
+        Dim Параметры As String = "-quiet -J -r" & If(UDF, " -udf", "") & " -o """ & Файл & """ "
+        If Загрузочный Then
+            File.WriteAllBytes(Папка & "boot.img", New Byte(2047) {})
+            Параметры &= "-b boot.img -no-emul-boot -boot-load-size 4 "
+        End If
+        Dim Процесс As Process = Process.Start(New ProcessStartInfo("genisoimage", Параметры & """" & Папка & """") With {.UseShellExecute = False})
+        Процесс.WaitForExit()
+        Assert.Equal(0, Процесс.ExitCode)
         Return Файл
     End Function
 
