@@ -64,12 +64,31 @@ Module Помощь
         Return Файл
     End Function
 
+    Private ReadOnly Тип As New mtype.ТипДистрибутива
+
+    ''' <summary>What Обзор папки and Добавить do: detect the folder's type and name, then add it.</summary>
+
+    Sub ДобавитьПапку(ByVal Форма As Бутлер.Form1, ByVal Путь As String)
+        Форма.Путь_к_папке.Text = Путь
+        Форма.Название_папки.Text = Тип.НазваниеСистемы_Папка(Путь)
+        Задать(Форма, "тип1", Тип.ТипСистемы_Папка(Путь).ToString)
+        Вызвать(Форма, "Добавить1_Click")
+    End Sub
+
+    ''' <summary>What Обзор образа and Добавить do for an image.</summary>
+    Sub ДобавитьОбраз(ByVal Форма As Бутлер.Form1, ByVal Путь As String)
+        Форма.Путь_к_образу.Text = Путь
+        Форма.Название_образа.Text = Тип.НазваниеСистемы_Образ(Путь)
+        Задать(Форма, "тип2", Тип.ТипСистемы_Образ(Путь).ToString)
+        Вызвать(Форма, "Добавить2_Click")
+    End Sub
+
     Function Поле(ByVal Объект As Object, ByVal Имя As String) As Object
         Return Объект.GetType().GetField(Имя, BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.Public).GetValue(Объект)
     End Function
 
     Sub Задать(ByVal Объект As Object, ByVal Имя As String, ByVal Значение As Object)
-        Объект.GetType().GetField(Имя, BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.Public).SetValue(Объект, Значение)
+        Объект.GetType().GetField(Имя, BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.Static).SetValue(Объект, Значение)
     End Sub
 
     Sub Вызвать(ByVal Объект As Object, ByVal Имя As String, ParamArray ByVal Аргументы As Object())
@@ -90,6 +109,7 @@ Module Помощь
         Microsoft.Win32.Registry.SetValue(Ключ, "Grub", "3")
         Бутлер.My.MyProject.Forms.Form1 = Nothing
         Dim Форма As Бутлер.Form1 = Бутлер.My.MyProject.Forms.Form1
+        Задать(Форма, "x", 0)
         Форма.Show()
         Application.DoEvents()
         Return Форма

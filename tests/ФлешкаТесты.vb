@@ -6,22 +6,6 @@ Imports mlst
 
 ''' <summary>Making the drive, from СозданиеМеню on (the steps before it need Windows).</summary>
 Public Class ФлешкаТесты
-    Private ReadOnly Тип As New mtype.ТипДистрибутива
-
-    Private Sub ДобавитьПапку(ByVal Форма As Form1, ByVal Путь As String)
-        Форма.Путь_к_папке.Text = Путь
-        Форма.Название_папки.Text = Тип.НазваниеСистемы_Папка(Путь)
-        Задать(Форма, "тип1", Тип.ТипСистемы_Папка(Путь).ToString)
-        Вызвать(Форма, "Добавить1_Click")
-    End Sub
-
-    Private Sub ДобавитьОбраз(ByVal Форма As Form1, ByVal Путь As String)
-        Форма.Путь_к_образу.Text = Путь
-        Форма.Название_образа.Text = Тип.НазваниеСистемы_Образ(Путь)
-        Задать(Форма, "тип2", Тип.ТипСистемы_Образ(Путь).ToString)
-        Вызвать(Форма, "Добавить2_Click")
-    End Sub
-
     ''' <summary>What СтартX sets after its confirmation; then СозданиеМеню and the worker.</summary>
     Private Function Записать(ByVal Форма As Form1, ByVal Флешка As String) As List(Of String)
         Задать(Форма, "КоллекцияЗагрузок", Форма.Список.Items)

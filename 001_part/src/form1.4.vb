@@ -61,7 +61,7 @@ Partial Public Class Form1
             End If
             ' The file name is a random seven-digit number from 1000000 to 9999998, since the
             ' upper bound of Next is exclusive.
-            b.Save(My.Computer.FileSystem.SpecialDirectories.MyPictures & "\BOUTLER\" & r.Next(1000000, 9999999) & ".jpg", System.Drawing.Imaging.ImageFormat.Bmp)
+            b.Save(IO.Path.Combine(My.Computer.FileSystem.SpecialDirectories.MyPictures, "BOUTLER", r.Next(1000000, 9999999) & ".jpg"), System.Drawing.Imaging.ImageFormat.Bmp)
         End If
 
         If e.KeyCode = Keys.Delete Then

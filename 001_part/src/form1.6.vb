@@ -359,7 +359,7 @@ Partial Public Class Form1
         s = e.Data.GetData(DataFormats.FileDrop, True)
         ' A directory goes to folder detection and anything else to image detection. The same test
         ' is repeated when choosing the name.
-        If My.Computer.FileSystem.GetDirectoryInfo(s(0).ToUpper).Exists Then
+        If My.Computer.FileSystem.GetDirectoryInfo(s(0)).Exists Then
             тип = Тип_дистрибутива.ТипСистемы_Папка(s(0).ToString).ToString
         Else
             тип = Тип_дистрибутива.ТипСистемы_Образ(s(0).ToString).ToString
@@ -431,7 +431,7 @@ Partial Public Class Form1
         Список.Items.Add(x + 1)
 
 
-        If My.Computer.FileSystem.GetDirectoryInfo(s(0).ToUpper).Exists Then
+        If My.Computer.FileSystem.GetDirectoryInfo(s(0)).Exists Then
             Список.Items(x).SubItems.Add(Тип_дистрибутива.НазваниеСистемы_Папка(s(0).ToString))
         Else
             Список.Items(x).SubItems.Add(Тип_дистрибутива.НазваниеСистемы_Образ(s(0).ToString))
@@ -449,7 +449,7 @@ Partial Public Class Form1
             Select Case True
                 ' Case Is = compares the test value True with Exists, so this case matches any
                 ' existing directory.
-                Case Is = My.Computer.FileSystem.GetDirectoryInfo(s(0).ToUpper).Exists
+                Case Is = My.Computer.FileSystem.GetDirectoryInfo(s(0)).Exists
                     e.Effect = DragDropEffects.Copy
                 ' The upper-cased path matches ".ISO" anywhere, not only as the extension.
                 ' "D:\A.ISO.BAK" is accepted.
