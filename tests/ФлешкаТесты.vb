@@ -82,4 +82,23 @@ Public Class ФлешкаТесты
         Assert.Equal(Типы, Журнал.SelectNodes("/Структура/Меню/Тип").Cast(Of Xml.XmlNode)().Select(Function(Узел) Узел.InnerText).ToArray())
         Форма.Close()
     End Sub
+
+    <Fact>
+    Sub Нехватка_места_даёт_тексты_90_и_91_и_ничего_не_пишет()
+        Dim Форма As Form1 = НоваяФорма()
+        Dim Linux As String = НоваяПапка()
+        Файл(Linux & "boot/isolinux/isolinux.bin", "isolinux")
+        Dim Большой As String = Образ(Linux)
+        ДобавитьОбраз(Форма, Большой)
+        Dim Флешка As String = НоваяПапка()
+        GC.Collect()
+        GC.WaitForPendingFinalizers()
+        Using Поток As New FileStream(Большой, FileMode.Open)
+            Поток.SetLength(New DriveInfo(Microsoft.VisualBasic.Left(Флешка, 2)).TotalFreeSpace + (1L << 30))
+        End Using
+        Assert.Equal({ТС.ПолучитьТекст(90) & vbCrLf & ТС.ПолучитьТекст(91)}, Записать(Форма, Флешка))
+        Assert.Empty(Directory.GetFileSystemEntries(Флешка))
+        File.Delete(Большой)
+        Форма.Close()
+    End Sub
 End Class
