@@ -35,6 +35,15 @@ Module Помощь
         Return Папка
     End Function
 
+    ''' <summary>An Alkid Live tree: A386 with TXTSETUP.SIF that names it, SETUPLDR.BIN, NTDETECT.COM.</summary>
+    Function ПапкаAlkid() As String
+        Dim Папка As String = НоваяПапка()
+        Файл(Папка & "A386/TXTSETUP.SIF", "Starting Alkid Live CD")
+        Файл(Папка & "A386/SETUPLDR.BIN", "ldr")
+        Файл(Папка & "A386/NTDETECT.COM", "ntdetect")
+        Return Папка
+    End Function
+
     ''' <summary>A Vista-or-later setup tree whose sources\install.wim is a real WIM named Имя.</summary>
     Function ПапкаVista(ByVal Имя As String) As String
         Dim Папка As String = НоваяПапка()

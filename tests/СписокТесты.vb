@@ -34,10 +34,7 @@ Public Class СписокТесты
     <Fact>
     Sub Брошенное_определяется_второе_и_неизвестное_отклоняются_до_удаления()
         Dim Форма As Form1 = НоваяФорма()
-        Dim Alkid As String = НоваяПапка()
-        Файл(Alkid & "A386/txtsetup.sif", "Starting Alkid Live CD")
-        Файл(Alkid & "A386/setupldr.bin", "ldr")
-        Файл(Alkid & "A386/ntdetect.com", "nt")
+        Dim Alkid As String = ПапкаAlkid()
         Dim Kasper As String = НоваяПапка()
         Файл(Kasper & "Rescue/KRD.VERSION", "10")
         Dim Пусто As String = НоваяПапка()
@@ -69,10 +66,7 @@ Public Class СписокТесты
     <Fact>
     Sub Удаление_кнопкой_образа_снимает_флаг_Alkid_и_перенумеровывает()
         Dim Форма As Form1 = НоваяФорма()
-        Dim Alkid As String = НоваяПапка()
-        Файл(Alkid & "A386/txtsetup.sif", "Starting Alkid Live CD")
-        Файл(Alkid & "A386/setupldr.bin", "ldr")
-        Файл(Alkid & "A386/ntdetect.com", "nt")
+        Dim Alkid As String = ПапкаAlkid()
         Вызвать(Форма, "Консоль_Click_1")
         Вызвать(Форма, "Добавить3_Click")
         ДобавитьОбраз(Форма, Образ(Alkid))

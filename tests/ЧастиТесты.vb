@@ -116,12 +116,9 @@ Public Class mtypeТесты
     <InlineData("boot", True, "Live_UDF", "Live CD")>
     <InlineData("plain", False, "Нет", "Неизвестный образ")>
     Sub Тип_и_название_образа(ByVal Вид As String, ByVal UDF As Boolean, ByVal Ожидаемый As String, ByVal Название As String)
-        Dim Папка As String = If(Вид = "XP", ПапкаXP(), If(Вид = "Vista", ПапкаVista("Windows Server 2008"), НоваяПапка()))
+        Dim Папка As String = If(Вид = "XP", ПапкаXP(), If(Вид = "Vista", ПапкаVista("Windows Server 2008"), If(Вид = "Alkid", ПапкаAlkid(), НоваяПапка())))
         Select Case Вид
-            Case "Alkid"
-                Файл(Папка & "A386/txtsetup.sif", "Starting Alkid Live CD")
-                Файл(Папка & "A386/setupldr.bin", "ldr")
-                Файл(Папка & "A386/ntdetect.com", "nt")
+            Case "XP", "Vista", "Alkid"
             Case "LiveCD" : Файл(Папка & "i386/setupldr.bin", "ldr")
             Case "Kasper" : Файл(Папка & "Rescue/KRD.VERSION", "10")
             Case "Eset" : Файл(Папка & "sysrescue/base/004-eset.lzm", "eset")
