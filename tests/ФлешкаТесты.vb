@@ -76,6 +76,7 @@ Public Class ФлешкаТесты
         Dim Журнал As New Xml.XmlDocument
         Журнал.Load(Флешка & "root/list.xml")
         Assert.Equal(1, Журнал.SelectNodes("/Структура/Оглавление").Count)
+        Assert.Equal({"Нет темы", "3", "GRLDR"}, {"Тема", "Загрузчик", "MBR"}.Select(Function(Имя) Журнал.SelectSingleNode("/Структура/Оглавление/" & Имя).InnerText).ToArray())
         Assert.Equal(Типы, Журнал.SelectNodes("/Структура/Меню/Тип").Cast(Of Xml.XmlNode)().Select(Function(Узел) Узел.InnerText).ToArray())
         Форма.Close()
     End Sub
