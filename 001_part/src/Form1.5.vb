@@ -236,8 +236,8 @@ Partial Public Class Form1
         If ОбщийРазмерФайлов + 50000 < My.Computer.FileSystem.GetDriveInfo(Microsoft.VisualBasic.Left(Приемник, 2)).TotalFreeSpace Then
             состпрогресса = True
             Строка_общего_состояния = ТС.ПолучитьТекст(105)
-            ' Grub is a String compared with numbers, so VB converts it. "1" selects Grub, "2"
-            ' Grub2, and "3" or any other number Boot. A value that is not numeric makes the
+            ' Grub is a String compared with numbers, so VB converts it. "1" selects v_0_4_4, "2"
+            ' v_0_4_5_b, and "3" or any other number v_0_4_6_a. A value that is not numeric makes the
             ' comparison throw.
             Select Case Grub
                 Case 1
@@ -261,7 +261,7 @@ Partial Public Class Form1
                         Windows_NT.Создание_Windows_ИзПапки(Источник(c), Приемник, c)
                         ЖурналФлешки.СозданиеМеню(c, ТипСистемы(c).ToString(), НаименованиеПункта(c), c, МенюЗагрузчика.Создание_текста_меню(ТипСистемы(c), НаименованиеПункта(c), c), "Folder")
                     ' This type is logged with "several" in place of the item number, as are
-                    ' Виндовс_RT_ISO, KEY_cesar, Alkid_Live_CD and REACT.
+                    ' WindowsRT_ISO, WindowsRT_UDF, Alkid_ISO and Alkid_UDF.
                     Case mlst.Меню_загрузчика.Тип.WindowsRT_F
                         Строка_общего_состояния = c & ". " & ТС.ПолучитьТекст(81)
                         Windows_RT.Создание_W7_ИзПапки(Источник(c), Приемник, c)
@@ -306,7 +306,7 @@ Partial Public Class Form1
                         Строка_общего_состояния = c & ". " & ТС.ПолучитьТекст(85) & " " & My.Computer.FileSystem.GetFileInfo(Источник(c)).Name
                         Windows_RT.Создание_W7_ИзISO(Источник(c), Приемник, c)
                         ЖурналФлешки.СозданиеМеню(c, ТипСистемы(c).ToString(), НаименованиеПункта(c), "several", МенюЗагрузчика.Создание_текста_меню(ТипСистемы(c), НаименованиеПункта(c), c), "ISO")
-                    ' The image is copied whole as liveCD.iso, the same name Rescue_Live_CD uses,
+                    ' The image is copied whole as liveCD.iso, the same name Live_ISO uses,
                     ' but it is logged as UDF.
                     Case mlst.Меню_загрузчика.Тип.Live_UDF
                         Строка_общего_состояния = c & ". " & ТС.ПолучитьТекст(81) & " " & My.Computer.FileSystem.GetFileInfo(Источник(c)).Name

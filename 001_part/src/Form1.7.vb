@@ -23,7 +23,7 @@ Partial Public Class Form1
         Dim Switch As Boolean = True
 
         Select Case Switch
-            ' A Loader image is always refused, whatever the list holds.
+            ' An image of type Нет is always refused, whatever the list holds.
             Case тип2 = mlst.Меню_загрузчика.Тип.Нет.ToString
                 Путь_к_образу.Text = ""
                 Название_образа.Text = ""
@@ -49,7 +49,7 @@ Partial Public Class Form1
 
     Private Sub Добавить2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Добавить2.Click
         ' Once set, these flags make Обзор_образа_Click refuse later images of the same group.
-        ' BOOTMGR and NTLDR share one flag, and Win9x and Win9xme share the other.
+        ' WindowsRT_ISO and WindowsRT_UDF share one flag, and Alkid_ISO and Alkid_UDF share the other.
         Dim Switch As Boolean = тип2 = mlst.Меню_загрузчика.Тип.WindowsRT_ISO.ToString
         If Switch Then
             флагвиста = True
@@ -98,7 +98,7 @@ Partial Public Class Form1
 
         Select Case Switch
             ' Column 3 holds the type name. Removing its entry clears the matching flag, so that
-            ' type can be added again. Grub also clears флагвиста.
+            ' type can be added again. WindowsRT_F also clears флагвиста.
             Case (itemNode.SubItems(3).Text = mlst.Меню_загрузчика.Тип.WindowsRT_F.ToString) : флагвиста = False
             Case (itemNode.SubItems(3).Text = mlst.Меню_загрузчика.Тип.WindowsRT_ISO.ToString) : флагвиста = False
             Case (itemNode.SubItems(3).Text = mlst.Меню_загрузчика.Тип.WindowsRT_UDF.ToString) : флагвиста = False

@@ -492,7 +492,7 @@ Partial Public Class Form1
         End If
 
         Select Case True
-            ' A packed folder is refused outright, whatever entries are already present.
+            ' A folder with no setup (type Нет) is refused outright, whatever entries are already present.
             Case тип1 = mlst.Меню_загрузчика.Тип.Нет.ToString
                 Путь_к_образу.Text = ""
                 Название_папки.Text = ""
