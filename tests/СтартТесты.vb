@@ -24,6 +24,13 @@ Public Class СтартТесты
     Sub Список_дисков_с_постоянными_только_при_ShowDrive()
         Dim Форма As Form1 = НоваяФорма(ShowDrive:=True)
         Assert.Contains(Форма.Список_дисков.Items.Cast(Of ListViewItem)(), Function(Диск) Диск.Text = "Локальный диск (/)" AndAlso Диск.SubItems(1).Text = "/")
+        Dim Дисков As Integer = Форма.Список_дисков.Items.Count
+        Форма.Список_дисков.Items.Clear()
+        Вызвать(Форма, "Timer2_Tick")
+        Assert.Empty(Форма.Список_дисков.Items)
+        Задать(Форма, "КоличествоДисков", 0L)
+        Вызвать(Форма, "Timer2_Tick")
+        Assert.Equal(Дисков, Форма.Список_дисков.Items.Count)
         Форма.Close()
         Форма = НоваяФорма(ShowDrive:=False)
         Assert.DoesNotContain(Форма.Список_дисков.Items.Cast(Of ListViewItem)(), Function(Диск) Диск.Text.StartsWith("Локальный диск"))
