@@ -78,7 +78,11 @@ Public Class ФлешкаТесты
         Assert.Equal(1, Журнал.SelectNodes("/Структура/Оглавление").Count)
         Assert.Equal({"Нет темы", "3", "GRLDR"}, {"Тема", "Загрузчик", "MBR"}.Select(Function(Имя) Журнал.SelectSingleNode("/Структура/Оглавление/" & Имя).InnerText).ToArray())
         Assert.Equal(Типы, Журнал.SelectNodes("/Структура/Меню/Тип").Cast(Of Xml.XmlNode)().Select(Function(Узел) Узел.InnerText).ToArray())
-        Форма.Close()
+        Вызвать(Форма, "Timer1_Tick")
+        Assert.Equal({ТС.ПолучитьТекст(72), ТС.ПолучитьТекст(53), "100%"}, {Форма.Label8.Text, Форма.Label14.Text, Форма.Label10.Text})
+        Assert.True(Форма.Button1.Enabled)
+        Вызвать(Форма, "ButtonX1_Click_1")
+        Assert.True(Форма.IsDisposed)
     End Sub
 
     <Fact>
