@@ -92,6 +92,14 @@ Module Помощь
         Вызвать(Форма, "Добавить2_Click")
     End Sub
 
+    ''' <summary>
+    ''' The drive's \DosDevices value under HKLM\SYSTEM\MountedDevices, which WindowsNT reads by the
+    ''' first two characters of the target (the registry lives in files under Mono).
+    ''' </summary>
+    Sub ЗаписатьДиск(ByVal Флешка As String, ByVal Байты As Byte())
+        Microsoft.Win32.Registry.SetValue("HKEY_LOCAL_MACHINE\SYSTEM\MountedDevices", "\DosDevices\" & Microsoft.VisualBasic.Left(Флешка, 2), Байты, Microsoft.Win32.RegistryValueKind.Binary)
+    End Sub
+
     Function Поле(ByVal Объект As Object, ByVal Имя As String) As Object
         Return Объект.GetType().GetField(Имя, BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.Public).GetValue(Объект)
     End Function

@@ -61,7 +61,7 @@ Public Class ПрограммаТесты
     <Fact>
     Sub XP_из_образа_даёт_WIN_ISO_migrate_inf_и_setup_cmd()
         Dim Флешка As String = НоваяПапка()
-        Microsoft.Win32.Registry.SetValue("HKEY_LOCAL_MACHINE\SYSTEM\MountedDevices", "\DosDevices\" & Microsoft.VisualBasic.Left(Флешка, 2), New Byte() {&H5C, &H0, &HA}, Microsoft.Win32.RegistryValueKind.Binary)
+        ЗаписатьДиск(Флешка, New Byte() {&H5C, &H0, &HA})
         Dim Источник As String = Образ(ПапкаXP())
         Размер(2) = New FileInfo(Источник).Length
         Call New WindowsNT().Создание_Windows_ИзISO(Источник, Флешка, 2)
@@ -89,7 +89,7 @@ Public Class ПрограммаТесты
     <InlineData("[unattended]" & vbCrLf & "oempreinstall=no" & vbCrLf)>
     Sub Файл_ответов_XP_получает_оба_ключа_со_значением_0(ByVal Исходный As String)
         Dim Флешка As String = НоваяПапка()
-        Microsoft.Win32.Registry.SetValue("HKEY_LOCAL_MACHINE\SYSTEM\MountedDevices", "\DosDevices\" & Microsoft.VisualBasic.Left(Флешка, 2), New Byte() {1}, Microsoft.Win32.RegistryValueKind.Binary)
+        ЗаписатьДиск(Флешка, New Byte() {1})
         Dim XP As String = ПапкаXP()
         File.WriteAllText(XP & "i386/WINNT.SIF", Исходный)
         Call New WindowsNT().Создание_Windows_ИзISO(Образ(XP), Флешка, 1)

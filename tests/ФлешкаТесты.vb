@@ -11,7 +11,7 @@ Public Class ФлешкаТесты
         Задать(Форма, "КоллекцияЗагрузок", Форма.Список.Items)
         Задать(Форма, "КоличествоЗагрузок", Форма.Список.Items.Count)
         Задать(Форма, "Приемник", Флешка)
-        Microsoft.Win32.Registry.SetValue("HKEY_LOCAL_MACHINE\SYSTEM\MountedDevices", "\DosDevices\" & Microsoft.VisualBasic.Left(Флешка, 2), New Byte() {&H1A, &H5, &HFF}, Microsoft.Win32.RegistryValueKind.Binary)
+        ЗаписатьДиск(Флешка, New Byte() {&H1A, &H5, &HFF})
         Dim Ошибка As Exception = Nothing
         AddHandler Форма.ОтдельныйПоток.RunWorkerCompleted, Sub(s, e) Ошибка = e.Error
         Dim Тексты As List(Of String) = Сообщения(Sub()
