@@ -90,8 +90,10 @@ Public Class СписокТесты
         Вызвать(Форма, "Добавить3_Click")
         Форма.Список_дисков.Items(0).Selected = True
         Assert.True(Форма.Далее.Enabled)
+        Dim Место As Drawing.Rectangle = Форма.Panel1.Bounds
         Вызвать(Форма, "Далее_Click")
         Assert.True(Форма.Panel3.Visible)
+        Assert.Equal(Место, Форма.Panel3.Bounds)
         Assert.Equal(15, Форма.Темочки.Items.Count)
         Форма.Темочки.Items(2).Selected = True
         Вызвать(Форма, "Темочки_Click")
