@@ -87,17 +87,56 @@ Public Class ПрограммаТесты
     <InlineData("[data]" & vbCrLf & "msdosinitiated=""1""" & vbCrLf & "unattendedinstall=""yes""" & vbCrLf)>
     <InlineData("[data]" & vbCrLf & "unattendedinstall=""yes""" & vbCrLf)>
     <InlineData("[unattended]" & vbCrLf & "oempreinstall=no" & vbCrLf)>
-    Sub Файл_ответов_XP_получает_оба_ключа_со_значением_0(ByVal Исходный As String)
-        Dim Флешка As String = НоваяПапка()
-        ЗаписатьДиск(Флешка, New Byte() {1})
+    <InlineData("[data]" & vbCrLf & "MsDosInitiated = ""1""" & vbCrLf & "AutoPartition = 1" & vbCrLf)>
+    <InlineData("[Data]" & vbCrLf & "UnattendedInstall=""Yes""" & vbCrLf)>
+    Sub Файл_ответов_XP_из_ISO_и_UDF_получает_оба_ключа_со_значением_0(ByVal Исходный As String)
         Dim XP As String = ПапкаXP()
         File.WriteAllText(XP & "i386/WINNT.SIF", Исходный)
-        Call New WindowsNT().Создание_Windows_ИзISO(Образ(XP), Флешка, 1)
-        Dim Строки As String() = File.ReadAllText(Флешка & "1/WIN/i386/WINNT.SIF").Split({vbCr, vbLf}, StringSplitOptions.RemoveEmptyEntries)
-        Assert.Equal("[data]", Строки(0))
-        Assert.Equal(1, Строки.Count(Function(Строка) Строка = "msdosinitiated=""0"""))
-        Assert.Equal(1, Строки.Count(Function(Строка) Строка = "autopartition=""0"""))
-        Assert.Equal(Исходный.Contains("unattendedinstall"), Строки.Contains("unattendedinstall=""yes"""))
+        Dim Путь As String = Образ(XP, UDF:=True)
+        For Each UDF As Boolean In {False, True}
+            Dim Флешка As String = НоваяПапка()
+            ЗаписатьДиск(Флешка, New Byte() {1})
+            If UDF Then
+                Call New WindowsNT().Создание_Windows_ИзUDF(Путь, Флешка, 1)
+            Else
+                Call New WindowsNT().Создание_Windows_ИзISO(Путь, Флешка, 1)
+            End If
+            Dim Строки As String() = File.ReadAllText(Флешка & "1/WIN/i386/WINNT.SIF").Split({vbCr, vbLf}, StringSplitOptions.RemoveEmptyEntries)
+            Assert.Equal("[data]", Строки(0))
+            Assert.Equal({"autopartition=""0""", "msdosinitiated=""0"""}, Строки.Where(Function(Строка) Строка.ToLower.Contains("autopartition") OrElse Строка.ToLower.Contains("msdosinitiated")).OrderBy(Function(Строка) Строка).ToArray())
+            Assert.Equal(Исходный.Contains("unattendedinstall"), Строки.Contains("unattendedinstall=""yes"""))
+        Next
+    End Sub
+
+    ''' <summary>An XP x64 source: AMD64 beside i386, each with its own TXTSETUP.SIF and BOOTFONT.BIN.</summary>
+    <Theory>
+    <InlineData(False)>
+    <InlineData(True)>
+    Sub XP_с_AMD64_из_ISO_и_UDF_берёт_файлы_AMD64(ByVal UDF As Boolean)
+        Dim XP As String = ПапкаXP()
+        Файл(XP & "i386/BOOTFONT.BIN", "font")
+        For Each Имя As String In {"BOOTFONT.BIN", "NTDETECT.COM", "SETUPLDR.BIN"}
+            Файл(XP & "AMD64/" & Имя, Имя)
+        Next
+        Файл(XP & "AMD64/TXTSETUP.SIF", TxtSetup.Replace("Professional", "Professional x64 Edition"))
+        ' The UDF writer deletes the copied answer file through My.Computer.FileSystem.DeleteFile, which fails under Mono.
+        If Not UDF Then Файл(XP & "AMD64/WINNT.SIF", "[Data]" & vbCrLf & "AutoPartition=1" & vbCrLf & "FullName=""AMD64 User""" & vbCrLf)
+        Dim Флешка As String = НоваяПапка()
+        ЗаписатьДиск(Флешка, New Byte() {1})
+        If UDF Then
+            Call New WindowsNT().Создание_Windows_ИзUDF(Образ(XP, UDF:=True), Флешка, 1)
+        Else
+            Call New WindowsNT().Создание_Windows_ИзISO(Образ(XP), Флешка, 1)
+        End If
+        Using Поток As FileStream = File.OpenRead(Флешка & "1/WIN.ISO")
+            Dim Загрузочный As New CDReader(Поток, True)
+            Assert.True(Загрузочный.FileExists("\BOOTFONT.BIN"))
+            Dim Текст As String = New StreamReader(Загрузочный.OpenFile("\AMD64\TXTSETUP.SIF", FileMode.Open), Encoding.Default).ReadToEnd()
+            Assert.Contains("x64 Edition", Текст)
+            Assert.Contains("SetupSourcePath = ""\1\WIN\""", Текст)
+            Assert.Contains("BootPath = ""\1\WIN\AMD64\""", Текст)
+        End Using
+        If Not UDF Then Assert.Equal({"[Data]", "autopartition=""0""", "msdosinitiated=""0""", "FullName=""AMD64 User"""}, File.ReadAllText(Флешка & "1/WIN/AMD64/WINNT.SIF").Split({vbCr, vbLf}, StringSplitOptions.RemoveEmptyEntries))
     End Sub
 
     <Fact>

@@ -11,7 +11,9 @@ Public Class СписокТесты
         Dim Форма As Form1 = НоваяФорма()
         Dim XP As String = ПапкаXP()
         ДобавитьПапку(Форма, XP.TrimEnd(Path.DirectorySeparatorChar))
-        ДобавитьОбраз(Форма, Образ(XP))
+        Dim Путь As String = Образ(XP)
+        ДобавитьОбраз(Форма, Путь)
+        File.Open(Путь, FileMode.Open, FileAccess.ReadWrite, FileShare.None).Close()
         Assert.Equal({"1|Установка Windows XP Professional|WindowsNT_F", "2|Установка Windows XP Professional|WindowsNT_ISO"}, Строки(Форма))
         Assert.Equal("", Форма.Путь_к_образу.Text)
         Assert.False(Форма.Добавить2.Enabled)
@@ -64,17 +66,23 @@ Public Class СписокТесты
     End Sub
 
     <Fact>
-    Sub Удаление_кнопкой_образа_снимает_флаг_Alkid_и_перенумеровывает()
+    Sub Удаление_кнопками_снимает_флаги_Alkid_и_KRD_и_перенумеровывает()
         Dim Форма As Form1 = НоваяФорма()
         Dim Alkid As String = ПапкаAlkid()
         Вызвать(Форма, "Консоль_Click_1")
         Вызвать(Форма, "Добавить3_Click")
         ДобавитьОбраз(Форма, Образ(Alkid))
+        Dim Kasper As String = НоваяПапка()
+        Файл(Kasper & "Rescue/KRD.VERSION", "10")
+        Бросить(Форма, Образ(Kasper))
         Assert.True(CBool(Поле(Форма, "флагAlkid")))
         Форма.Список.Items(1).Selected = True
         Assert.True(Форма.Удалить2.Enabled)
         Вызвать(Форма, "Удалить2_Click")
         Assert.False(CBool(Поле(Форма, "флагAlkid")))
+        Форма.Список.Items(1).Selected = True
+        Вызвать(Форма, "Удалить1_Click")
+        Assert.False(CBool(Поле(Форма, "флагKRD")))
         Форма.Список.Items(0).Selected = True
         Вызвать(Форма, "Удалить3_Click")
         Assert.Empty(Форма.Список.Items)

@@ -86,20 +86,23 @@ Public Class ФлешкаТесты
     End Sub
 
     <Fact>
-    Sub Нехватка_места_даёт_тексты_90_и_91_и_ничего_не_пишет()
+    Sub Нехватка_места_даёт_тексты_90_и_91_ничего_не_пишет_и_открывает_Готово()
         Dim Форма As Form1 = НоваяФорма()
         Dim Linux As String = НоваяПапка()
         Файл(Linux & "boot/isolinux/isolinux.bin", "isolinux")
         Dim Большой As String = Образ(Linux)
         ДобавитьОбраз(Форма, Большой)
         Dim Флешка As String = НоваяПапка()
-        GC.Collect()
-        GC.WaitForPendingFinalizers()
         Using Поток As New FileStream(Большой, FileMode.Open)
             Поток.SetLength(New DriveInfo(Microsoft.VisualBasic.Left(Флешка, 2)).TotalFreeSpace + (1L << 30))
         End Using
+        ОбщийРазмерДистрибутива = 1000
+        Текущий_размер_загруженных_файлов_дистрибутива = 0
+        Форма.Timer1.Start()
         Assert.Equal({ТС.ПолучитьТекст(90) & vbCrLf & ТС.ПолучитьТекст(91)}, Записать(Форма, Флешка))
         Assert.Empty(Directory.GetFileSystemEntries(Флешка))
+        Assert.Equal(ТС.ПолучитьТекст(72), Форма.Label8.Text)
+        Assert.True(Форма.Button1.Enabled)
         File.Delete(Большой)
         Форма.Close()
     End Sub

@@ -51,27 +51,28 @@ Public Class AlkidLive
     End Sub
     Private Sub КопированиеФайлов_Из_ISO1(ByVal Образ_файлов As CDReader, ByVal Приемник_файлов As String, ByVal Каталог As String)
         ' Files are copied first, then each subfolder is created on the target before recursing
-        ' into it, so extraction always writes into an existing folder.
+        ' into it, so extraction always writes into an existing folder. Only the first "A386" of
+        ' a path, its top folder, is replaced.
         For Each ISO_File As DiscFileInfo In Образ_файлов.GetDirectoryInfo(Каталог).GetFiles()
             Строка_состояния = ТС.ПолучитьТекст(5) & " " & ISO_File.Name
-            Извлечение_Файла_ISO(Образ_файлов, ISO_File.FullName, Replace(ISO_File.FullName, "A386", Приемник_файлов))
+            Извлечение_Файла_ISO(Образ_файлов, ISO_File.FullName, Replace(ISO_File.FullName, "A386", Приемник_файлов, 1, 1))
             Общий_размер_загруженных_файлов = Общий_размер_загруженных_файлов + ISO_File.Length
             Текущий_размер_загруженных_файлов_дистрибутива = Текущий_размер_загруженных_файлов_дистрибутива + ISO_File.Length
         Next
         For Each ISO_Dir As DiscDirectoryInfo In Образ_файлов.GetDirectoryInfo(Каталог).GetDirectories()
-            My.Computer.FileSystem.CreateDirectory(Replace(ISO_Dir.FullName, "A386", Приемник_файлов))
+            My.Computer.FileSystem.CreateDirectory(Replace(ISO_Dir.FullName, "A386", Приемник_файлов, 1, 1))
             КопированиеФайлов_Из_ISO1(Образ_файлов, Приемник_файлов, ISO_Dir.FullName)
         Next
     End Sub
     Private Sub КопированиеФайлов_Из_UDF1(ByVal Образ_файлов As UdfReader, ByVal Приемник_файлов As String, ByVal Каталог As String)
         For Each UDF_File As DiscFileInfo In Образ_файлов.GetDirectoryInfo(Каталог).GetFiles()
             Строка_состояния = ТС.ПолучитьТекст(5) & " " & UDF_File.Name
-            Извлечение_Файла_UDF(Образ_файлов, UDF_File.FullName, Replace(UDF_File.FullName, "A386", Приемник_файлов))
+            Извлечение_Файла_UDF(Образ_файлов, UDF_File.FullName, Replace(UDF_File.FullName, "A386", Приемник_файлов, 1, 1))
             Общий_размер_загруженных_файлов = Общий_размер_загруженных_файлов + UDF_File.Length
             Текущий_размер_загруженных_файлов_дистрибутива = Текущий_размер_загруженных_файлов_дистрибутива + UDF_File.Length
         Next
         For Each UDF_Dir As DiscDirectoryInfo In Образ_файлов.GetDirectoryInfo(Каталог).GetDirectories()
-            My.Computer.FileSystem.CreateDirectory(Replace(UDF_Dir.FullName, "A386", Приемник_файлов))
+            My.Computer.FileSystem.CreateDirectory(Replace(UDF_Dir.FullName, "A386", Приемник_файлов, 1, 1))
             КопированиеФайлов_Из_UDF1(Образ_файлов, Приемник_файлов, UDF_Dir.FullName)
         Next
     End Sub
@@ -79,24 +80,24 @@ Public Class AlkidLive
     Private Sub КопированиеФайлов_Из_ISO2(ByVal Образ_файлов As CDReader, ByVal Приемник_файлов As String, ByVal Каталог As String)
         For Each ISO_File As DiscFileInfo In Образ_файлов.GetDirectoryInfo(Каталог).GetFiles()
             Строка_состояния = ТС.ПолучитьТекст(5) & " " & ISO_File.Name
-            Извлечение_Файла_ISO(Образ_файлов, ISO_File.FullName, Replace(ISO_File.FullName, "PROGRAMS", Приемник_файлов))
+            Извлечение_Файла_ISO(Образ_файлов, ISO_File.FullName, Replace(ISO_File.FullName, "PROGRAMS", Приемник_файлов, 1, 1))
             Общий_размер_загруженных_файлов = Общий_размер_загруженных_файлов + ISO_File.Length
             Текущий_размер_загруженных_файлов_дистрибутива = Текущий_размер_загруженных_файлов_дистрибутива + ISO_File.Length
         Next
         For Each ISO_Dir As DiscDirectoryInfo In Образ_файлов.GetDirectoryInfo(Каталог).GetDirectories()
-            My.Computer.FileSystem.CreateDirectory(Replace(ISO_Dir.FullName, "PROGRAMS", Приемник_файлов))
+            My.Computer.FileSystem.CreateDirectory(Replace(ISO_Dir.FullName, "PROGRAMS", Приемник_файлов, 1, 1))
             КопированиеФайлов_Из_ISO2(Образ_файлов, Приемник_файлов, ISO_Dir.FullName)
         Next
     End Sub
     Private Sub КопированиеФайлов_Из_UDF2(ByVal Образ_файлов As UdfReader, ByVal Приемник_файлов As String, ByVal Каталог As String)
         For Each UDF_File As DiscFileInfo In Образ_файлов.GetDirectoryInfo(Каталог).GetFiles()
             Строка_состояния = ТС.ПолучитьТекст(5) & " " & UDF_File.Name
-            Извлечение_Файла_UDF(Образ_файлов, UDF_File.FullName, Replace(UDF_File.FullName, "PROGRAMS", Приемник_файлов))
+            Извлечение_Файла_UDF(Образ_файлов, UDF_File.FullName, Replace(UDF_File.FullName, "PROGRAMS", Приемник_файлов, 1, 1))
             Общий_размер_загруженных_файлов = Общий_размер_загруженных_файлов + UDF_File.Length
             Текущий_размер_загруженных_файлов_дистрибутива = Текущий_размер_загруженных_файлов_дистрибутива + UDF_File.Length
         Next
         For Each UDF_Dir As DiscDirectoryInfo In Образ_файлов.GetDirectoryInfo(Каталог).GetDirectories()
-            My.Computer.FileSystem.CreateDirectory(Replace(UDF_Dir.FullName, "PROGRAMS", Приемник_файлов))
+            My.Computer.FileSystem.CreateDirectory(Replace(UDF_Dir.FullName, "PROGRAMS", Приемник_файлов, 1, 1))
             КопированиеФайлов_Из_UDF2(Образ_файлов, Приемник_файлов, UDF_Dir.FullName)
         Next
     End Sub

@@ -351,8 +351,8 @@ Partial Public Class Form1
             ЖурналФлешки.Запись(Приемник & "\root\list.xml")
             Строка_общего_состояния = ТС.ПолучитьТекст(53)
         Else
-            ' No loader files or images are written in this branch.
-            Timer1.Stop()
+            ' No loader files or images are written in this branch. Timer1 goes on polling and
+            ' stops itself once the worker has ended.
             MsgBox(ТС.ПолучитьТекст(90) & vbNewLine & ТС.ПолучитьТекст(91), MsgBoxStyle.Critical)
 
         End If

@@ -102,6 +102,7 @@ Partial Public Class Form1
             Case (itemNode.SubItems(3).Text = mlst.Меню_загрузчика.Тип.WindowsRT_F.ToString) : флагвиста = False
             Case (itemNode.SubItems(3).Text = mlst.Меню_загрузчика.Тип.WindowsRT_ISO.ToString) : флагвиста = False
             Case (itemNode.SubItems(3).Text = mlst.Меню_загрузчика.Тип.WindowsRT_UDF.ToString) : флагвиста = False
+            Case (itemNode.SubItems(3).Text = mlst.Меню_загрузчика.Тип.KRD.ToString) : флагKRD = False
             Case (itemNode.SubItems(3).Text = mlst.Меню_загрузчика.Тип.Alkid_ISO.ToString) : флагAlkid = False
             Case (itemNode.SubItems(3).Text = mlst.Меню_загрузчика.Тип.Alkid_UDF.ToString) : флагAlkid = False
         End Select
@@ -153,6 +154,7 @@ Partial Public Class Form1
             Case (itemNode.SubItems(3).Text = mlst.Меню_загрузчика.Тип.WindowsRT_F.ToString) : флагвиста = False
             Case (itemNode.SubItems(3).Text = mlst.Меню_загрузчика.Тип.WindowsRT_ISO.ToString) : флагвиста = False
             Case (itemNode.SubItems(3).Text = mlst.Меню_загрузчика.Тип.WindowsRT_UDF.ToString) : флагвиста = False
+            Case (itemNode.SubItems(3).Text = mlst.Меню_загрузчика.Тип.KRD.ToString) : флагKRD = False
             Case (itemNode.SubItems(3).Text = mlst.Меню_загрузчика.Тип.Alkid_ISO.ToString) : флагAlkid = False
             Case (itemNode.SubItems(3).Text = mlst.Меню_загрузчика.Тип.Alkid_UDF.ToString) : флагAlkid = False
         End Select

@@ -75,10 +75,9 @@ Public Class SWXP
             My.Computer.FileSystem.WriteAllText(PrWXP & indexd & "\WIN\i386\migrate.inf", texps, True)
             ТекРазмерФ = ТекРазмерФ + 1000
             Состояние2 = My.Resources.String22
-            ' The whole answer file is lowercased before patching, so the written WINNT.SIF is all
-            ' lowercase and the key tests match regardless of CompareMethod.
+            ' The answer file keeps its case: the key tests and replacements below ignore case.
             If My.Computer.FileSystem.FileExists(IsWXP & "\i386\WINNT.SIF") Then
-                ФайлВинт = File.ReadAllText(IsWXP & "\i386\WINNT.SIF", System.Text.Encoding.Default).ToLower
+                ФайлВинт = File.ReadAllText(IsWXP & "\i386\WINNT.SIF", System.Text.Encoding.Default)
                 ' The copied WINNT.SIF is removed so the patched text replaces it.
                 My.Computer.FileSystem.DeleteFile(PrWXP & indexd & "\WIN\i386\WINNT.SIF", Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
 
@@ -88,24 +87,23 @@ Public Class SWXP
                 ' inserts both after every [data]; no [data] prepends a new section.
                 Select Case bufbool
                     Case InStr(ФайлВинт, "autopartition", CompareMethod.Text) > 0 And _
-                         InStr(ФайлВинт, "msdosinitiated", CompareMethod.Binary) > 0
+                         InStr(ФайлВинт, "msdosinitiated", CompareMethod.Text) > 0
 
-                        ФайлВинт = Regex.Replace(ФайлВинт, "msdosinitiated\s{0,5}=.{0,}", "msdosinitiated=""0""")
-                        ФайлВинт = Regex.Replace(ФайлВинт, "autopartition\s{0,5}=.{0,}", "autopartition=""0""")
+                        ФайлВинт = Regex.Replace(ФайлВинт, "msdosinitiated\s{0,5}=.{0,}", "msdosinitiated=""0""", RegexOptions.IgnoreCase)
+                        ФайлВинт = Regex.Replace(ФайлВинт, "autopartition\s{0,5}=.{0,}", "autopartition=""0""", RegexOptions.IgnoreCase)
                     Case InStr(ФайлВинт, "msdosinitiated", CompareMethod.Text) > 0
-                        ФайлВинт = Regex.Replace(ФайлВинт, "msdosinitiated\s{0,5}=.{0,}", "msdosinitiated=""0""" & vbNewLine & "autopartition=""0""")
+                        ФайлВинт = Regex.Replace(ФайлВинт, "msdosinitiated\s{0,5}=.{0,}", "msdosinitiated=""0""" & vbNewLine & "autopartition=""0""", RegexOptions.IgnoreCase)
                     Case InStr(ФайлВинт, "autopartition", CompareMethod.Text) > 0
-                        ФайлВинт = Regex.Replace(ФайлВинт, "autopartition\s{0,5}=.{0,}", "autopartition=""0""" & vbNewLine & "msdosinitiated=""0""")
+                        ФайлВинт = Regex.Replace(ФайлВинт, "autopartition\s{0,5}=.{0,}", "autopartition=""0""" & vbNewLine & "msdosinitiated=""0""", RegexOptions.IgnoreCase)
                     Case InStr(ФайлВинт, "[data]", CompareMethod.Text) > 0
-                        ФайлВинт = Replace(ФайлВинт, "[data]", "[data]" & vbNewLine & "msdosinitiated=""0""" & vbNewLine & "autopartition=""0""")
+                        ФайлВинт = Replace(ФайлВинт, "[data]", "[data]" & vbNewLine & "msdosinitiated=""0""" & vbNewLine & "autopartition=""0""", Compare:=CompareMethod.Text)
                     Case InStr(ФайлВинт, "[data]", CompareMethod.Text) = 0
                         ФайлВинт = "[data]" & vbNewLine & "msdosinitiated=""0""" & vbNewLine & "autopartition=""0""" & vbNewLine & vbNewLine & ФайлВинт
                     Case False
 
                 End Select
-                ' Written without an encoding, so UTF-8 is used although the source was read with
-                ' Encoding.Default.
-                File.WriteAllText(PrWXP & indexd & "\WIN\i386\WINNT.SIF", ФайлВинт)
+                ' Written back with Encoding.Default, the code page it was read with.
+                File.WriteAllText(PrWXP & indexd & "\WIN\i386\WINNT.SIF", ФайлВинт, System.Text.Encoding.Default)
 
             Else
                 ' Without a source answer file the chablon5 resource is written instead.
@@ -155,24 +153,24 @@ Public Class SWXP
             ТекРазмерФ = ТекРазмерФ + 1000
             Состояние2 = My.Resources.String22
             If My.Computer.FileSystem.FileExists(IsWXP & "\AMD64\WINNT.SIF") Then
-                ФайлВинт = File.ReadAllText(IsWXP & "\AMD64\WINNT.SIF", System.Text.Encoding.Default).ToLower
+                ФайлВинт = File.ReadAllText(IsWXP & "\AMD64\WINNT.SIF", System.Text.Encoding.Default)
                 My.Computer.FileSystem.DeleteFile(PrWXP & indexd & "\WIN\AMD64\WINNT.SIF", Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
                 Select Case True
-                    Case InStr(ФайлВинт, "autopartition", CompareMethod.Binary) > 0 And _
-                        InStr(ФайлВинт, "msdosinitiated", CompareMethod.Binary) > 0
-                        ФайлВинт = Regex.Replace(ФайлВинт, "msdosinitiated\s{0,5}=.{0,}", "msdosinitiated=""0""")
-                        ФайлВинт = Regex.Replace(ФайлВинт, "autopartition\s{0,5}=.{0,}", "autopartition=""0""")
-                    Case InStr(ФайлВинт, "msdosinitiated", CompareMethod.Binary) > 0
+                    Case InStr(ФайлВинт, "autopartition", CompareMethod.Text) > 0 And _
+                        InStr(ФайлВинт, "msdosinitiated", CompareMethod.Text) > 0
+                        ФайлВинт = Regex.Replace(ФайлВинт, "msdosinitiated\s{0,5}=.{0,}", "msdosinitiated=""0""", RegexOptions.IgnoreCase)
+                        ФайлВинт = Regex.Replace(ФайлВинт, "autopartition\s{0,5}=.{0,}", "autopartition=""0""", RegexOptions.IgnoreCase)
+                    Case InStr(ФайлВинт, "msdosinitiated", CompareMethod.Text) > 0
 
-                        ФайлВинт = Regex.Replace(ФайлВинт, "msdosinitiated\s{0,5}=.{0,}", "msdosinitiated=""0""" & vbNewLine & "autopartition=""0""")
-                    Case InStr(ФайлВинт, "autopartition", CompareMethod.Binary) > 0
-                        ФайлВинт = Regex.Replace(ФайлВинт, "autopartition\s{0,5}=.{0,}", "autopartition=""0""" & vbNewLine & "msdosinitiated=""0""")
-                    Case InStr(ФайлВинт, "[data]", CompareMethod.Binary) > 0
-                        ФайлВинт = Replace(ФайлВинт, "[data]", "[data]" & vbNewLine & "msdosinitiated=""0""" & vbNewLine & "autopartition=""0""")
-                    Case InStr(ФайлВинт, "[data]", CompareMethod.Binary) = 0
+                        ФайлВинт = Regex.Replace(ФайлВинт, "msdosinitiated\s{0,5}=.{0,}", "msdosinitiated=""0""" & vbNewLine & "autopartition=""0""", RegexOptions.IgnoreCase)
+                    Case InStr(ФайлВинт, "autopartition", CompareMethod.Text) > 0
+                        ФайлВинт = Regex.Replace(ФайлВинт, "autopartition\s{0,5}=.{0,}", "autopartition=""0""" & vbNewLine & "msdosinitiated=""0""", RegexOptions.IgnoreCase)
+                    Case InStr(ФайлВинт, "[data]", CompareMethod.Text) > 0
+                        ФайлВинт = Replace(ФайлВинт, "[data]", "[data]" & vbNewLine & "msdosinitiated=""0""" & vbNewLine & "autopartition=""0""", Compare:=CompareMethod.Text)
+                    Case InStr(ФайлВинт, "[data]", CompareMethod.Text) = 0
                         ФайлВинт = "[data]" & vbNewLine & "msdosinitiated=""0""" & vbNewLine & "autopartition=""0""" & vbNewLine & vbNewLine & ФайлВинт
                 End Select
-                File.WriteAllText(PrWXP & indexd & "\WIN\AMD64\WINNT.SIF", ФайлВинт)
+                File.WriteAllText(PrWXP & indexd & "\WIN\AMD64\WINNT.SIF", ФайлВинт, System.Text.Encoding.Default)
 
             Else
                 My.Computer.FileSystem.WriteAllBytes(PrWXP & indexd & "\WIN\AMD64\WINNT.SIF", My.Resources.chablon5, False)
@@ -188,7 +186,7 @@ Public Class SWXP
             My.Computer.FileSystem.WriteAllText(PrWXP & indexd & "\WIN\AMD64\setup.cmd", Replace(My.Resources.setup1, "WINSETUPX", indexd), False)
             My.Computer.FileSystem.WriteAllBytes(PrWXP & indexd & "\WIN\AMD64\setupWST.exe", My.Resources.setupWST, False)
             cd.AddDirectory("AMD64")
-            If My.Computer.FileSystem.FileExists(PrWXP & indexd & "\WIN\AMD64\BOOTFONT.BIN") Then cd.AddFile("BOOTFONT.BIN", PrWXP & indexd & "\WIN\AMD64\BOOTFONT.BIN")
+            If My.Computer.FileSystem.FileExists(PrWXP & indexd & "\WIN\AMD64\BOOTFONT.BIN") And Not My.Computer.FileSystem.FileExists(PrWXP & indexd & "\WIN\i386\BOOTFONT.BIN") Then cd.AddFile("BOOTFONT.BIN", PrWXP & indexd & "\WIN\AMD64\BOOTFONT.BIN")
 
             cd.AddFile("AMD64\NTDETECT.COM", IsWXP & "\AMD64\NTDETECT.COM")
             cd.AddFile("AMD64\SETUPLDR.BIN", IsWXP & "\AMD64\SETUPLDR.BIN")

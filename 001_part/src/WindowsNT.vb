@@ -69,10 +69,9 @@ Public Class WindowsNT
             Общий_размер_загруженных_файлов = Общий_размер_загруженных_файлов + 1000
             Строка_состояния = ТС.ПолучитьТекст(8)
             If IO.File.Exists(Источник_файлов & "\i386\WINNT.SIF") Then  'ОБРАБОТКА ФАЙЛА ОТВЕТОВ
-                ' The whole answer file is lowercased before editing, so every key, value and
-                ' section is written back in lower case. The file is read with the ANSI code page
-                ' (Encoding.Default), but the WriteAllText call below writes UTF-8.
-                Dim Текст_Winntsif = IO.File.ReadAllText(Источник_файлов & "\i386\WINNT.SIF", System.Text.Encoding.Default).ToLower
+                ' The answer file keeps its case: the key tests and replacements below ignore case.
+                ' It is read and written back with the ANSI code page (Encoding.Default).
+                Dim Текст_Winntsif = IO.File.ReadAllText(Источник_файлов & "\i386\WINNT.SIF", System.Text.Encoding.Default)
                 Dim Параметр_автоматического_форматирования As Boolean
                 ' This removes the copy made during the folder copy before the edited text is
                 ' written. My.Computer.FileSystem.DeleteFile throws if that copy is missing.
@@ -83,21 +82,21 @@ Public Class WindowsNT
                 ' present, only msdosinitiated, only autopartition, a [data] header with neither
                 ' key, no [data] header at all. On every path the result has msdosinitiated="0"
                 ' and autopartition="0".
-                If Параметр_автоматического_форматирования = (InStr(Текст_Winntsif, "autopartition", CompareMethod.Text) > 0 And InStr(Текст_Winntsif, "msdosinitiated", CompareMethod.Binary) > 0) Then
-                    Текст_Winntsif = System.Text.RegularExpressions.Regex.Replace(Текст_Winntsif, "msdosinitiated\s{0,5}=.{0,}", "msdosinitiated=""0""")
-                    Текст_Winntsif = System.Text.RegularExpressions.Regex.Replace(Текст_Winntsif, "autopartition\s{0,5}=.{0,}", "autopartition=""0""")
+                If Параметр_автоматического_форматирования = (InStr(Текст_Winntsif, "autopartition", CompareMethod.Text) > 0 And InStr(Текст_Winntsif, "msdosinitiated", CompareMethod.Text) > 0) Then
+                    Текст_Winntsif = System.Text.RegularExpressions.Regex.Replace(Текст_Winntsif, "msdosinitiated\s{0,5}=.{0,}", "msdosinitiated=""0""", System.Text.RegularExpressions.RegexOptions.IgnoreCase)
+                    Текст_Winntsif = System.Text.RegularExpressions.Regex.Replace(Текст_Winntsif, "autopartition\s{0,5}=.{0,}", "autopartition=""0""", System.Text.RegularExpressions.RegexOptions.IgnoreCase)
                 ElseIf Параметр_автоматического_форматирования = (InStr(Текст_Winntsif, "msdosinitiated", CompareMethod.Text) > 0) Then
-                    Текст_Winntsif = System.Text.RegularExpressions.Regex.Replace(Текст_Winntsif, "msdosinitiated\s{0,5}=.{0,}", "msdosinitiated=""0""" & vbCrLf & "autopartition=""0""")
+                    Текст_Winntsif = System.Text.RegularExpressions.Regex.Replace(Текст_Winntsif, "msdosinitiated\s{0,5}=.{0,}", "msdosinitiated=""0""" & vbCrLf & "autopartition=""0""", System.Text.RegularExpressions.RegexOptions.IgnoreCase)
                 ElseIf Параметр_автоматического_форматирования = (InStr(Текст_Winntsif, "autopartition", CompareMethod.Text) > 0) Then
-                    Текст_Winntsif = System.Text.RegularExpressions.Regex.Replace(Текст_Winntsif, "autopartition\s{0,5}=.{0,}", "autopartition=""0""" & vbCrLf & "msdosinitiated=""0""")
+                    Текст_Winntsif = System.Text.RegularExpressions.Regex.Replace(Текст_Winntsif, "autopartition\s{0,5}=.{0,}", "autopartition=""0""" & vbCrLf & "msdosinitiated=""0""", System.Text.RegularExpressions.RegexOptions.IgnoreCase)
                 ElseIf Параметр_автоматического_форматирования = (InStr(Текст_Winntsif, "[data]", CompareMethod.Text) > 0) Then
-                    Текст_Winntsif = Replace(Текст_Winntsif, "[data]", "[data]" & vbCrLf & "msdosinitiated=""0""" & vbCrLf & "autopartition=""0""")
+                    Текст_Winntsif = Replace(Текст_Winntsif, "[data]", "[data]" & vbCrLf & "msdosinitiated=""0""" & vbCrLf & "autopartition=""0""", Compare:=CompareMethod.Text)
                 ElseIf Параметр_автоматического_форматирования = (InStr(Текст_Winntsif, "[data]", CompareMethod.Text) = 0) Then
                     Текст_Winntsif = "[data]" & vbCrLf & "msdosinitiated=""0""" & vbCrLf & "autopartition=""0""" & vbCrLf & vbCrLf & Текст_Winntsif
                 ElseIf Параметр_автоматического_форматирования = False Then
                 End If
                 ' Only the destination copy changes; the source answer file is left as it was.
-                IO.File.WriteAllText(Приемник_файлов & Индекс & "\WIN\i386\WINNT.SIF", Текст_Winntsif) 'ЗАПИСЬ ИЗМЕНЕНИЙ В ФАЙЛ ОТВЕТОВ  
+                IO.File.WriteAllText(Приемник_файлов & Индекс & "\WIN\i386\WINNT.SIF", Текст_Winntsif, System.Text.Encoding.Default) 'ЗАПИСЬ ИЗМЕНЕНИЙ В ФАЙЛ ОТВЕТОВ  
             Else
                 ' With no answer file in the source, the template resource is written in its
                 ' place.
@@ -130,6 +129,7 @@ Public Class WindowsNT
             Текст_сценария.Сброс()
         End If
         ' Same steps as the i386 branch, applied to the AMD64 folder with paths under \WIN\AMD64\.
+        ' Its BOOTFONT.BIN goes to the image root only when the i386 folder has none.
         If IO.Directory.Exists(Источник_файлов & "\AMD64") Then
             Dim Текст_сценария As New TXTSETUP
             Строка_состояния = ТС.ПолучитьТекст(7)
@@ -138,25 +138,25 @@ Public Class WindowsNT
             Общий_размер_загруженных_файлов = Общий_размер_загруженных_файлов + 1000
             ' Same answer file rewrite as the i386 branch, reading the AMD64 copy.
             If My.Computer.FileSystem.FileExists(Источник_файлов & "\AMD64\WINNT.SIF") Then  'ОБРАБОТКА ФАЙЛА ОТВЕТОВ
-                Dim Текст_Winntsif = IO.File.ReadAllText(Источник_файлов & "\AMD64\WINNT.SIF", System.Text.Encoding.Default).ToLower
+                Dim Текст_Winntsif = IO.File.ReadAllText(Источник_файлов & "\AMD64\WINNT.SIF", System.Text.Encoding.Default)
                 Dim Параметр_автоматического_форматирования As Boolean
                 My.Computer.FileSystem.DeleteFile(Приемник_файлов & Индекс & "\WIN\AMD64\WINNT.SIF", FileIO.UIOption.OnlyErrorDialogs, FileIO.RecycleOption.DeletePermanently)
                 Параметр_автоматического_форматирования = True
                 ' Same branch order as the i386 rewrite. Every path sets both keys to "0".
-                If Параметр_автоматического_форматирования = (InStr(Текст_Winntsif, "autopartition", CompareMethod.Text) > 0 And InStr(Текст_Winntsif, "msdosinitiated", CompareMethod.Binary) > 0) Then
-                    Текст_Winntsif = System.Text.RegularExpressions.Regex.Replace(Текст_Winntsif, "msdosinitiated\s{0,5}=.{0,}", "msdosinitiated=""0""")
-                    Текст_Winntsif = System.Text.RegularExpressions.Regex.Replace(Текст_Winntsif, "autopartition\s{0,5}=.{0,}", "autopartition=""0""")
+                If Параметр_автоматического_форматирования = (InStr(Текст_Winntsif, "autopartition", CompareMethod.Text) > 0 And InStr(Текст_Winntsif, "msdosinitiated", CompareMethod.Text) > 0) Then
+                    Текст_Winntsif = System.Text.RegularExpressions.Regex.Replace(Текст_Winntsif, "msdosinitiated\s{0,5}=.{0,}", "msdosinitiated=""0""", System.Text.RegularExpressions.RegexOptions.IgnoreCase)
+                    Текст_Winntsif = System.Text.RegularExpressions.Regex.Replace(Текст_Winntsif, "autopartition\s{0,5}=.{0,}", "autopartition=""0""", System.Text.RegularExpressions.RegexOptions.IgnoreCase)
                 ElseIf Параметр_автоматического_форматирования = (InStr(Текст_Winntsif, "msdosinitiated", CompareMethod.Text) > 0) Then
-                    Текст_Winntsif = System.Text.RegularExpressions.Regex.Replace(Текст_Winntsif, "msdosinitiated\s{0,5}=.{0,}", "msdosinitiated=""0""" & vbCrLf & "autopartition=""0""")
+                    Текст_Winntsif = System.Text.RegularExpressions.Regex.Replace(Текст_Winntsif, "msdosinitiated\s{0,5}=.{0,}", "msdosinitiated=""0""" & vbCrLf & "autopartition=""0""", System.Text.RegularExpressions.RegexOptions.IgnoreCase)
                 ElseIf Параметр_автоматического_форматирования = (InStr(Текст_Winntsif, "autopartition", CompareMethod.Text) > 0) Then
-                    Текст_Winntsif = System.Text.RegularExpressions.Regex.Replace(Текст_Winntsif, "autopartition\s{0,5}=.{0,}", "autopartition=""0""" & vbCrLf & "msdosinitiated=""0""")
+                    Текст_Winntsif = System.Text.RegularExpressions.Regex.Replace(Текст_Winntsif, "autopartition\s{0,5}=.{0,}", "autopartition=""0""" & vbCrLf & "msdosinitiated=""0""", System.Text.RegularExpressions.RegexOptions.IgnoreCase)
                 ElseIf Параметр_автоматического_форматирования = (InStr(Текст_Winntsif, "[data]", CompareMethod.Text) > 0) Then
-                    Текст_Winntsif = Replace(Текст_Winntsif, "[data]", "[data]" & vbCrLf & "msdosinitiated=""0""" & vbCrLf & "autopartition=""0""")
+                    Текст_Winntsif = Replace(Текст_Winntsif, "[data]", "[data]" & vbCrLf & "msdosinitiated=""0""" & vbCrLf & "autopartition=""0""", Compare:=CompareMethod.Text)
                 ElseIf Параметр_автоматического_форматирования = (InStr(Текст_Winntsif, "[data]", CompareMethod.Text) = 0) Then
                     Текст_Winntsif = "[data]" & vbCrLf & "msdosinitiated=""0""" & vbCrLf & "autopartition=""0""" & vbCrLf & vbCrLf & Текст_Winntsif
                 ElseIf Параметр_автоматического_форматирования = False Then
                 End If
-                IO.File.WriteAllText(Приемник_файлов & Индекс & "\WIN\AMD64\WINNT.SIF", Текст_Winntsif) 'ЗАПИСЬ ИЗМЕНЕНИЙ В ФАЙЛ ОТВЕТОВ  
+                IO.File.WriteAllText(Приемник_файлов & Индекс & "\WIN\AMD64\WINNT.SIF", Текст_Winntsif, System.Text.Encoding.Default) 'ЗАПИСЬ ИЗМЕНЕНИЙ В ФАЙЛ ОТВЕТОВ  
             Else
                 IO.File.WriteAllBytes(Приемник_файлов & Индекс & "\WIN\AMD64\WINNT.SIF", My.Resources.chablon5)
             End If
@@ -167,7 +167,7 @@ Public Class WindowsNT
             IO.File.WriteAllBytes(Приемник_файлов & Индекс & "\WIN\AMD64\setupWST.exe", My.Resources.setupWST)
             Строка_состояния = ТС.ПолучитьТекст(10)
             Образ_файла.AddDirectory("AMD64")
-            If My.Computer.FileSystem.FileExists(Приемник_файлов & Индекс & "\WIN\AMD64\BOOTFONT.BIN") Then Образ_файла.AddFile("BOOTFONT.BIN", Приемник_файлов & Индекс & "\WIN\AMD64\BOOTFONT.BIN")
+            If My.Computer.FileSystem.FileExists(Приемник_файлов & Индекс & "\WIN\AMD64\BOOTFONT.BIN") And Not IO.File.Exists(Приемник_файлов & Индекс & "\WIN\i386\BOOTFONT.BIN") Then Образ_файла.AddFile("BOOTFONT.BIN", Приемник_файлов & Индекс & "\WIN\AMD64\BOOTFONT.BIN")
             Образ_файла.AddFile("AMD64\NTDETECT.COM", Источник_файлов & "\AMD64\NTDETECT.COM")
             Образ_файла.AddFile("AMD64\SETUPLDR.BIN", Источник_файлов & "\AMD64\SETUPLDR.BIN")
             Текст_сценария.ПутьКФайлу = Источник_файлов & "\AMD64\TXTSETUP.SIF"
@@ -294,14 +294,15 @@ Public Class WindowsNT
             Общий_размер_загруженных_файлов = Общий_размер_загруженных_файлов + 1000
             Строка_состояния = ТС.ПолучитьТекст(8)
             If Образ_файлов.FileExists("\i386\WINNT.SIF") = True Then  'ОБРАБОТКА ФАЙЛА ОТВЕТОВ
-                ' Unlike the folder version, the text is not lowercased here and keeps the case it
-                ' has in the image. Only the InStr tests with CompareMethod.Text ignore case.
+                ' As in the folder version, the text keeps the case it has in the image, and the
+                ' tests and replacements below ignore case.
                 Dim Файл_ответов = Образ_файлов.OpenFile("\i386\WINNT.SIF", IO.FileMode.Open)
                 ' A VB array declared with upper bound Length - 1 holds exactly Length bytes, so
                 ' the whole answer file is read into memory.
                 Dim Байты_файла_ответов(Файл_ответов.Length - 1) As Byte
                 Файл_ответов.Position = 0
                 Файл_ответов.Read(Байты_файла_ответов, 0, Файл_ответов.Length)
+                Файл_ответов.Close()
                 Dim Текст_Winntsif = System.Text.Encoding.Default.GetString(Байты_файла_ответов)
                 Dim Параметр_автоматического_форматирования As Boolean
                 ' IO.File.Delete does nothing if the file is missing, so this step does not fail
@@ -312,20 +313,20 @@ Public Class WindowsNT
                 ' file, in any section. \s{0,5} allows up to five whitespace characters before
                 ' "=". The dot in .{0,} also matches a carriage return, so the line msdosinitiated
                 ' = "1" followed by CRLF becomes msdosinitiated="0" followed by a bare LF.
-                If Параметр_автоматического_форматирования = (InStr(Текст_Winntsif, "autopartition", CompareMethod.Text) > 0 And InStr(Текст_Winntsif, "msdosinitiated", CompareMethod.Binary) > 0) Then
-                    Текст_Winntsif = System.Text.RegularExpressions.Regex.Replace(Текст_Winntsif, "msdosinitiated\s{0,5}=.{0,}", "msdosinitiated=""0""")
-                    Текст_Winntsif = System.Text.RegularExpressions.Regex.Replace(Текст_Winntsif, "autopartition\s{0,5}=.{0,}", "autopartition=""0""")
+                If Параметр_автоматического_форматирования = (InStr(Текст_Winntsif, "autopartition", CompareMethod.Text) > 0 And InStr(Текст_Winntsif, "msdosinitiated", CompareMethod.Text) > 0) Then
+                    Текст_Winntsif = System.Text.RegularExpressions.Regex.Replace(Текст_Winntsif, "msdosinitiated\s{0,5}=.{0,}", "msdosinitiated=""0""", System.Text.RegularExpressions.RegexOptions.IgnoreCase)
+                    Текст_Winntsif = System.Text.RegularExpressions.Regex.Replace(Текст_Winntsif, "autopartition\s{0,5}=.{0,}", "autopartition=""0""", System.Text.RegularExpressions.RegexOptions.IgnoreCase)
                 ElseIf Параметр_автоматического_форматирования = (InStr(Текст_Winntsif, "msdosinitiated", CompareMethod.Text) > 0) Then
-                    Текст_Winntsif = System.Text.RegularExpressions.Regex.Replace(Текст_Winntsif, "msdosinitiated\s{0,5}=.{0,}", "msdosinitiated=""0""" & vbCrLf & "autopartition=""0""")
+                    Текст_Winntsif = System.Text.RegularExpressions.Regex.Replace(Текст_Winntsif, "msdosinitiated\s{0,5}=.{0,}", "msdosinitiated=""0""" & vbCrLf & "autopartition=""0""", System.Text.RegularExpressions.RegexOptions.IgnoreCase)
                 ElseIf Параметр_автоматического_форматирования = (InStr(Текст_Winntsif, "autopartition", CompareMethod.Text) > 0) Then
-                    Текст_Winntsif = System.Text.RegularExpressions.Regex.Replace(Текст_Winntsif, "autopartition\s{0,5}=.{0,}", "autopartition=""0""" & vbCrLf & "msdosinitiated=""0""")
+                    Текст_Winntsif = System.Text.RegularExpressions.Regex.Replace(Текст_Winntsif, "autopartition\s{0,5}=.{0,}", "autopartition=""0""" & vbCrLf & "msdosinitiated=""0""", System.Text.RegularExpressions.RegexOptions.IgnoreCase)
                 ElseIf Параметр_автоматического_форматирования = (InStr(Текст_Winntsif, "[data]", CompareMethod.Text) > 0) Then
-                    Текст_Winntsif = Replace(Текст_Winntsif, "[data]", "[data]" & vbCrLf & "msdosinitiated=""0""" & vbCrLf & "autopartition=""0""")
+                    Текст_Winntsif = Replace(Текст_Winntsif, "[data]", "[data]" & vbCrLf & "msdosinitiated=""0""" & vbCrLf & "autopartition=""0""", Compare:=CompareMethod.Text)
                 ElseIf Параметр_автоматического_форматирования = (InStr(Текст_Winntsif, "[data]", CompareMethod.Text) = 0) Then
                     Текст_Winntsif = "[data]" & vbCrLf & "msdosinitiated=""0""" & vbCrLf & "autopartition=""0""" & vbCrLf & vbCrLf & Текст_Winntsif
                 ElseIf Параметр_автоматического_форматирования = False Then
                 End If
-                IO.File.WriteAllText(Приемник_файлов & Индекс & "\WIN\i386\WINNT.SIF", Текст_Winntsif) 'ЗАПИСЬ ИЗМЕНЕНИЙ В ФАЙЛ ОТВЕТОВ  
+                IO.File.WriteAllText(Приемник_файлов & Индекс & "\WIN\i386\WINNT.SIF", Текст_Winntsif, System.Text.Encoding.Default) 'ЗАПИСЬ ИЗМЕНЕНИЙ В ФАЙЛ ОТВЕТОВ  
             Else
                 IO.File.WriteAllBytes(Приемник_файлов & Индекс & "\WIN\i386\WINNT.SIF", My.Resources.chablon5)
             End If
@@ -363,29 +364,30 @@ Public Class WindowsNT
             Общий_размер_загруженных_файлов = Общий_размер_загруженных_файлов + 1000
             Строка_состояния = ТС.ПолучитьТекст(8)
             If Образ_файлов.FileExists("\AMD64\WINNT.SIF") = True Then  'ОБРАБОТКА ФАЙЛА ОТВЕТОВ
-                Dim Файл_ответов = Образ_файлов.OpenFile("\i386\WINNT.SIF", IO.FileMode.Open)
+                Dim Файл_ответов = Образ_файлов.OpenFile("\AMD64\WINNT.SIF", IO.FileMode.Open)
                 Dim Байты_файла_ответов(Файл_ответов.Length - 1) As Byte
                 Файл_ответов.Position = 0
                 Файл_ответов.Read(Байты_файла_ответов, 0, Файл_ответов.Length)
+                Файл_ответов.Close()
                 Dim Текст_Winntsif = System.Text.Encoding.Default.GetString(Байты_файла_ответов)
                 Dim Параметр_автоматического_форматирования As Boolean
                 IO.File.Delete(Приемник_файлов & Индекс & "\WIN\AMD64\WINNT.SIF")
                 Параметр_автоматического_форматирования = True
                 ' Same branch order and regex rules as the i386 rewrite above.
-                If Параметр_автоматического_форматирования = (InStr(Текст_Winntsif, "autopartition", CompareMethod.Text) > 0 And InStr(Текст_Winntsif, "msdosinitiated", CompareMethod.Binary) > 0) Then
-                    Текст_Winntsif = System.Text.RegularExpressions.Regex.Replace(Текст_Winntsif, "msdosinitiated\s{0,5}=.{0,}", "msdosinitiated=""0""")
-                    Текст_Winntsif = System.Text.RegularExpressions.Regex.Replace(Текст_Winntsif, "autopartition\s{0,5}=.{0,}", "autopartition=""0""")
+                If Параметр_автоматического_форматирования = (InStr(Текст_Winntsif, "autopartition", CompareMethod.Text) > 0 And InStr(Текст_Winntsif, "msdosinitiated", CompareMethod.Text) > 0) Then
+                    Текст_Winntsif = System.Text.RegularExpressions.Regex.Replace(Текст_Winntsif, "msdosinitiated\s{0,5}=.{0,}", "msdosinitiated=""0""", System.Text.RegularExpressions.RegexOptions.IgnoreCase)
+                    Текст_Winntsif = System.Text.RegularExpressions.Regex.Replace(Текст_Winntsif, "autopartition\s{0,5}=.{0,}", "autopartition=""0""", System.Text.RegularExpressions.RegexOptions.IgnoreCase)
                 ElseIf Параметр_автоматического_форматирования = (InStr(Текст_Winntsif, "msdosinitiated", CompareMethod.Text) > 0) Then
-                    Текст_Winntsif = System.Text.RegularExpressions.Regex.Replace(Текст_Winntsif, "msdosinitiated\s{0,5}=.{0,}", "msdosinitiated=""0""" & vbCrLf & "autopartition=""0""")
+                    Текст_Winntsif = System.Text.RegularExpressions.Regex.Replace(Текст_Winntsif, "msdosinitiated\s{0,5}=.{0,}", "msdosinitiated=""0""" & vbCrLf & "autopartition=""0""", System.Text.RegularExpressions.RegexOptions.IgnoreCase)
                 ElseIf Параметр_автоматического_форматирования = (InStr(Текст_Winntsif, "autopartition", CompareMethod.Text) > 0) Then
-                    Текст_Winntsif = System.Text.RegularExpressions.Regex.Replace(Текст_Winntsif, "autopartition\s{0,5}=.{0,}", "autopartition=""0""" & vbCrLf & "msdosinitiated=""0""")
+                    Текст_Winntsif = System.Text.RegularExpressions.Regex.Replace(Текст_Winntsif, "autopartition\s{0,5}=.{0,}", "autopartition=""0""" & vbCrLf & "msdosinitiated=""0""", System.Text.RegularExpressions.RegexOptions.IgnoreCase)
                 ElseIf Параметр_автоматического_форматирования = (InStr(Текст_Winntsif, "[data]", CompareMethod.Text) > 0) Then
-                    Текст_Winntsif = Replace(Текст_Winntsif, "[data]", "[data]" & vbCrLf & "msdosinitiated=""0""" & vbCrLf & "autopartition=""0""")
+                    Текст_Winntsif = Replace(Текст_Winntsif, "[data]", "[data]" & vbCrLf & "msdosinitiated=""0""" & vbCrLf & "autopartition=""0""", Compare:=CompareMethod.Text)
                 ElseIf Параметр_автоматического_форматирования = (InStr(Текст_Winntsif, "[data]", CompareMethod.Text) = 0) Then
                     Текст_Winntsif = "[data]" & vbCrLf & "msdosinitiated=""0""" & vbCrLf & "autopartition=""0""" & vbCrLf & vbCrLf & Текст_Winntsif
                 ElseIf Параметр_автоматического_форматирования = False Then
                 End If
-                IO.File.WriteAllText(Приемник_файлов & Индекс & "\WIN\AMD64\WINNT.SIF", Текст_Winntsif) 'ЗАПИСЬ ИЗМЕНЕНИЙ В ФАЙЛ ОТВЕТОВ  
+                IO.File.WriteAllText(Приемник_файлов & Индекс & "\WIN\AMD64\WINNT.SIF", Текст_Winntsif, System.Text.Encoding.Default) 'ЗАПИСЬ ИЗМЕНЕНИЙ В ФАЙЛ ОТВЕТОВ  
             Else
                 IO.File.WriteAllBytes(Приемник_файлов & Индекс & "\WIN\AMD64\WINNT.SIF", My.Resources.chablon5)
             End If
@@ -400,11 +402,11 @@ Public Class WindowsNT
             My.Computer.FileSystem.WriteAllBytes(Приемник_файлов & Индекс & "\WIN\AMD64\setupWST.exe", My.Resources.setupWST, False)
             Строка_состояния = ТС.ПолучитьТекст(10)
             Образ_файла.AddDirectory("AMD64")
-            If My.Computer.FileSystem.FileExists(Приемник_файлов & Индекс & "\WIN\AMD64\BOOTFONT.BIN") Then Образ_файла.AddFile("BOOTFONT.BIN", Приемник_файлов & Индекс & "\WIN\AMD64\BOOTFONT.BIN")
+            If My.Computer.FileSystem.FileExists(Приемник_файлов & Индекс & "\WIN\AMD64\BOOTFONT.BIN") And Not IO.File.Exists(Приемник_файлов & Индекс & "\WIN\i386\BOOTFONT.BIN") Then Образ_файла.AddFile("BOOTFONT.BIN", Приемник_файлов & Индекс & "\WIN\AMD64\BOOTFONT.BIN")
             Образ_файла.AddFile("AMD64\NTDETECT.COM", Приемник_файлов & Индекс & "\WIN\AMD64\NTDETECT.COM")
             Образ_файла.AddFile("AMD64\SETUPLDR.BIN", Приемник_файлов & Индекс & "\WIN\AMD64\SETUPLDR.BIN")
-            Текст_сценария.ПутьКФайлу = Приемник_файлов & Индекс & "\WIN\i386\TXTSETUP.SIF"
-            Текст_сценария.КаталогУстановщика = "\" & Индекс & "\AMD64\"
+            Текст_сценария.ПутьКФайлу = Приемник_файлов & Индекс & "\WIN\AMD64\TXTSETUP.SIF"
+            Текст_сценария.КаталогУстановщика = "\" & Индекс & "\WIN\"
             Текст_сценария.КаталогОсновной = "\" & Индекс & "\WIN\AMD64\"
             Текст_сценария.Индекс = Индекс
             Текст_сценария.Сложный = True
@@ -492,26 +494,27 @@ Public Class WindowsNT
                 Dim Байты_файла_ответов(Файл_ответов.Length - 1) As Byte
                 Файл_ответов.Position = 0
                 Файл_ответов.Read(Байты_файла_ответов, 0, Файл_ответов.Length)
+                Файл_ответов.Close()
                 Dim Текст_Winntsif = System.Text.Encoding.Default.GetString(Байты_файла_ответов)
                 Dim Параметр_автоматического_форматирования As Boolean
                 IO.File.Delete(Приемник_файлов & Индекс & "\WIN\i386\WINNT.SIF")
                 Параметр_автоматического_форматирования = True
                 ' Same branch order and regex rules as the ISO rewrite. Every path sets both keys
                 ' to "0".
-                If Параметр_автоматического_форматирования = (InStr(Текст_Winntsif, "autopartition", CompareMethod.Text) > 0 And InStr(Текст_Winntsif, "msdosinitiated", CompareMethod.Binary) > 0) Then
-                    Текст_Winntsif = System.Text.RegularExpressions.Regex.Replace(Текст_Winntsif, "msdosinitiated\s{0,5}=.{0,}", "msdosinitiated=""0""")
-                    Текст_Winntsif = System.Text.RegularExpressions.Regex.Replace(Текст_Winntsif, "autopartition\s{0,5}=.{0,}", "autopartition=""0""")
+                If Параметр_автоматического_форматирования = (InStr(Текст_Winntsif, "autopartition", CompareMethod.Text) > 0 And InStr(Текст_Winntsif, "msdosinitiated", CompareMethod.Text) > 0) Then
+                    Текст_Winntsif = System.Text.RegularExpressions.Regex.Replace(Текст_Winntsif, "msdosinitiated\s{0,5}=.{0,}", "msdosinitiated=""0""", System.Text.RegularExpressions.RegexOptions.IgnoreCase)
+                    Текст_Winntsif = System.Text.RegularExpressions.Regex.Replace(Текст_Winntsif, "autopartition\s{0,5}=.{0,}", "autopartition=""0""", System.Text.RegularExpressions.RegexOptions.IgnoreCase)
                 ElseIf Параметр_автоматического_форматирования = (InStr(Текст_Winntsif, "msdosinitiated", CompareMethod.Text) > 0) Then
-                    Текст_Winntsif = System.Text.RegularExpressions.Regex.Replace(Текст_Winntsif, "msdosinitiated\s{0,5}=.{0,}", "msdosinitiated=""0""" & vbCrLf & "autopartition=""0""")
+                    Текст_Winntsif = System.Text.RegularExpressions.Regex.Replace(Текст_Winntsif, "msdosinitiated\s{0,5}=.{0,}", "msdosinitiated=""0""" & vbCrLf & "autopartition=""0""", System.Text.RegularExpressions.RegexOptions.IgnoreCase)
                 ElseIf Параметр_автоматического_форматирования = (InStr(Текст_Winntsif, "autopartition", CompareMethod.Text) > 0) Then
-                    Текст_Winntsif = System.Text.RegularExpressions.Regex.Replace(Текст_Winntsif, "autopartition\s{0,5}=.{0,}", "autopartition=""0""" & vbCrLf & "msdosinitiated=""0""")
+                    Текст_Winntsif = System.Text.RegularExpressions.Regex.Replace(Текст_Winntsif, "autopartition\s{0,5}=.{0,}", "autopartition=""0""" & vbCrLf & "msdosinitiated=""0""", System.Text.RegularExpressions.RegexOptions.IgnoreCase)
                 ElseIf Параметр_автоматического_форматирования = (InStr(Текст_Winntsif, "[data]", CompareMethod.Text) > 0) Then
-                    Текст_Winntsif = Replace(Текст_Winntsif, "[data]", "[data]" & vbCrLf & "msdosinitiated=""0""" & vbCrLf & "autopartition=""0""")
+                    Текст_Winntsif = Replace(Текст_Winntsif, "[data]", "[data]" & vbCrLf & "msdosinitiated=""0""" & vbCrLf & "autopartition=""0""", Compare:=CompareMethod.Text)
                 ElseIf Параметр_автоматического_форматирования = (InStr(Текст_Winntsif, "[data]", CompareMethod.Text) = 0) Then
                     Текст_Winntsif = "[data]" & vbCrLf & "msdosinitiated=""0""" & vbCrLf & "autopartition=""0""" & vbCrLf & vbCrLf & Текст_Winntsif
                 ElseIf Параметр_автоматического_форматирования = False Then
                 End If
-                IO.File.WriteAllText(Приемник_файлов & Индекс & "\WIN\i386\WINNT.SIF", Текст_Winntsif) 'ЗАПИСЬ ИЗМЕНЕНИЙ В ФАЙЛ ОТВЕТОВ  
+                IO.File.WriteAllText(Приемник_файлов & Индекс & "\WIN\i386\WINNT.SIF", Текст_Winntsif, System.Text.Encoding.Default) 'ЗАПИСЬ ИЗМЕНЕНИЙ В ФАЙЛ ОТВЕТОВ  
             Else
                 IO.File.WriteAllBytes(Приемник_файлов & Индекс & "\WIN\i386\WINNT.SIF", My.Resources.chablon5)
             End If
@@ -544,29 +547,30 @@ Public Class WindowsNT
             Общий_размер_загруженных_файлов = Общий_размер_загруженных_файлов + 1000
             Строка_состояния = ТС.ПолучитьТекст(8)
             If Образ_файлов.FileExists("\AMD64\WINNT.SIF") = True Then  'ОБРАБОТКА ФАЙЛА ОТВЕТОВ
-                Dim Файл_ответов = Образ_файлов.OpenFile("\i386\WINNT.SIF", IO.FileMode.Open)
+                Dim Файл_ответов = Образ_файлов.OpenFile("\AMD64\WINNT.SIF", IO.FileMode.Open)
                 Dim Байты_файла_ответов(Файл_ответов.Length - 1) As Byte
                 Файл_ответов.Position = 0
                 Файл_ответов.Read(Байты_файла_ответов, 0, Файл_ответов.Length)
+                Файл_ответов.Close()
                 Dim Текст_Winntsif = System.Text.Encoding.Default.GetString(Байты_файла_ответов)
                 Dim Параметр_автоматического_форматирования As Boolean
                 My.Computer.FileSystem.DeleteFile(Приемник_файлов & Индекс & "\WIN\AMD64\WINNT.SIF", FileIO.UIOption.OnlyErrorDialogs, FileIO.RecycleOption.DeletePermanently)
                 Параметр_автоматического_форматирования = True
                 ' Same rewrite chain as the other answer files.
-                If Параметр_автоматического_форматирования = (InStr(Текст_Winntsif, "autopartition", CompareMethod.Text) > 0 And InStr(Текст_Winntsif, "msdosinitiated", CompareMethod.Binary) > 0) Then
-                    Текст_Winntsif = System.Text.RegularExpressions.Regex.Replace(Текст_Winntsif, "msdosinitiated\s{0,5}=.{0,}", "msdosinitiated=""0""")
-                    Текст_Winntsif = System.Text.RegularExpressions.Regex.Replace(Текст_Winntsif, "autopartition\s{0,5}=.{0,}", "autopartition=""0""")
+                If Параметр_автоматического_форматирования = (InStr(Текст_Winntsif, "autopartition", CompareMethod.Text) > 0 And InStr(Текст_Winntsif, "msdosinitiated", CompareMethod.Text) > 0) Then
+                    Текст_Winntsif = System.Text.RegularExpressions.Regex.Replace(Текст_Winntsif, "msdosinitiated\s{0,5}=.{0,}", "msdosinitiated=""0""", System.Text.RegularExpressions.RegexOptions.IgnoreCase)
+                    Текст_Winntsif = System.Text.RegularExpressions.Regex.Replace(Текст_Winntsif, "autopartition\s{0,5}=.{0,}", "autopartition=""0""", System.Text.RegularExpressions.RegexOptions.IgnoreCase)
                 ElseIf Параметр_автоматического_форматирования = (InStr(Текст_Winntsif, "msdosinitiated", CompareMethod.Text) > 0) Then
-                    Текст_Winntsif = System.Text.RegularExpressions.Regex.Replace(Текст_Winntsif, "msdosinitiated\s{0,5}=.{0,}", "msdosinitiated=""0""" & vbCrLf & "autopartition=""0""")
+                    Текст_Winntsif = System.Text.RegularExpressions.Regex.Replace(Текст_Winntsif, "msdosinitiated\s{0,5}=.{0,}", "msdosinitiated=""0""" & vbCrLf & "autopartition=""0""", System.Text.RegularExpressions.RegexOptions.IgnoreCase)
                 ElseIf Параметр_автоматического_форматирования = (InStr(Текст_Winntsif, "autopartition", CompareMethod.Text) > 0) Then
-                    Текст_Winntsif = System.Text.RegularExpressions.Regex.Replace(Текст_Winntsif, "autopartition\s{0,5}=.{0,}", "autopartition=""0""" & vbCrLf & "msdosinitiated=""0""")
+                    Текст_Winntsif = System.Text.RegularExpressions.Regex.Replace(Текст_Winntsif, "autopartition\s{0,5}=.{0,}", "autopartition=""0""" & vbCrLf & "msdosinitiated=""0""", System.Text.RegularExpressions.RegexOptions.IgnoreCase)
                 ElseIf Параметр_автоматического_форматирования = (InStr(Текст_Winntsif, "[data]", CompareMethod.Text) > 0) Then
-                    Текст_Winntsif = Replace(Текст_Winntsif, "[data]", "[data]" & vbCrLf & "msdosinitiated=""0""" & vbCrLf & "autopartition=""0""")
+                    Текст_Winntsif = Replace(Текст_Winntsif, "[data]", "[data]" & vbCrLf & "msdosinitiated=""0""" & vbCrLf & "autopartition=""0""", Compare:=CompareMethod.Text)
                 ElseIf Параметр_автоматического_форматирования = (InStr(Текст_Winntsif, "[data]", CompareMethod.Text) = 0) Then
                     Текст_Winntsif = "[data]" & vbCrLf & "msdosinitiated=""0""" & vbCrLf & "autopartition=""0""" & vbCrLf & vbCrLf & Текст_Winntsif
                 ElseIf Параметр_автоматического_форматирования = False Then
                 End If
-                IO.File.WriteAllText(Приемник_файлов & Индекс & "\WIN\AMD64\WINNT.SIF", Текст_Winntsif) 'ЗАПИСЬ ИЗМЕНЕНИЙ В ФАЙЛ ОТВЕТОВ  
+                IO.File.WriteAllText(Приемник_файлов & Индекс & "\WIN\AMD64\WINNT.SIF", Текст_Winntsif, System.Text.Encoding.Default) 'ЗАПИСЬ ИЗМЕНЕНИЙ В ФАЙЛ ОТВЕТОВ  
             Else
                 My.Computer.FileSystem.WriteAllBytes(Приемник_файлов & Индекс & "\WIN\AMD64\WINNT.SIF", My.Resources.chablon5, False)
             End If
@@ -581,11 +585,11 @@ Public Class WindowsNT
             My.Computer.FileSystem.WriteAllBytes(Приемник_файлов & Индекс & "\WIN\AMD64\setupWST.exe", My.Resources.setupWST, False)
             Строка_состояния = ТС.ПолучитьТекст(10)
             Образ_файла.AddDirectory("AMD64")
-            If IO.File.Exists(Приемник_файлов & Индекс & "\WIN\AMD64\BOOTFONT.BIN") Then Образ_файла.AddFile("BOOTFONT.BIN", Приемник_файлов & Индекс & "\WIN\AMD64\BOOTFONT.BIN")
+            If IO.File.Exists(Приемник_файлов & Индекс & "\WIN\AMD64\BOOTFONT.BIN") And Not IO.File.Exists(Приемник_файлов & Индекс & "\WIN\i386\BOOTFONT.BIN") Then Образ_файла.AddFile("BOOTFONT.BIN", Приемник_файлов & Индекс & "\WIN\AMD64\BOOTFONT.BIN")
             Образ_файла.AddFile("AMD64\NTDETECT.COM", Приемник_файлов & Индекс & "\WIN\AMD64\NTDETECT.COM")
             Образ_файла.AddFile("AMD64\SETUPLDR.BIN", Приемник_файлов & Индекс & "\WIN\AMD64\SETUPLDR.BIN")
-            Текст_сценария.ПутьКФайлу = Приемник_файлов & Индекс & "\WIN\i386\TXTSETUP.SIF"
-            Текст_сценария.КаталогУстановщика = "\" & Индекс & "\AMD64\"
+            Текст_сценария.ПутьКФайлу = Приемник_файлов & Индекс & "\WIN\AMD64\TXTSETUP.SIF"
+            Текст_сценария.КаталогУстановщика = "\" & Индекс & "\WIN\"
             Текст_сценария.КаталогОсновной = "\" & Индекс & "\WIN\AMD64\"
             Текст_сценария.Индекс = Индекс
             Текст_сценария.Сложный = True

@@ -62,6 +62,7 @@ Partial Public Class Form1
             ' The file name is a random seven-digit number from 1000000 to 9999998, since the
             ' upper bound of Next is exclusive.
             b.Save(IO.Path.Combine(My.Computer.FileSystem.SpecialDirectories.MyPictures, "BOUTLER", r.Next(1000000, 9999999) & ".jpg"), System.Drawing.Imaging.ImageFormat.Bmp)
+            b.Dispose()
         End If
 
         If e.KeyCode = Keys.Delete Then

@@ -319,6 +319,8 @@ Partial Public Class Form1
                 флагвиста = False
             Case Элемент.SubItems(3).Text = mlst.Меню_загрузчика.Тип.WindowsRT_UDF.ToString
                 флагвиста = False
+            Case Элемент.SubItems(3).Text = mlst.Меню_загрузчика.Тип.KRD.ToString
+                флагKRD = False
             Case Элемент.SubItems(3).Text = mlst.Меню_загрузчика.Тип.Alkid_ISO.ToString
                 флагAlkid = False
             Case Элемент.SubItems(3).Text = mlst.Меню_загрузчика.Тип.Alkid_UDF.ToString
