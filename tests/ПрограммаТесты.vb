@@ -3,7 +3,7 @@ Imports DiscUtils.Iso9660
 Imports DiscUtils.Udf
 Imports Бутлер
 
-''' <summary>The program's own pieces that writing a drive rests on (001_part).</summary>
+''' <summary>The program's own pieces that writing a drive rests on (Бутлер).</summary>
 Public Class ПрограммаТесты
     <Fact>
     Sub Копирование_и_извлечение_поднимают_оба_счётчика()
@@ -72,7 +72,7 @@ Public Class ПрограммаТесты
             Assert.Contains("SetupSourcePath = ""\2\WIN\""", Текст)
             Assert.Contains("BootPath = ""\2\WIN\I386\""", Текст)
         End Using
-        Dim Шаблон As String = File.ReadAllText("../../../../001_part/src/My/Resources/migrate.inf")
+        Dim Шаблон As String = File.ReadAllText("../../../../Бутлер/My/Resources/migrate.inf")
         Assert.Equal(Шаблон & vbCrLf & "5C,00,0A" & vbCrLf, File.ReadAllText(Флешка & "2/WIN/i386/migrate.inf"))
         Assert.Contains("\2\WIN\", File.ReadAllText(Флешка & "2/WIN/i386/setup.cmd"))
         Assert.Contains("autopartition=""0""", File.ReadAllText(Флешка & "2/WIN/i386/WINNT.SIF"))

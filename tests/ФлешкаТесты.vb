@@ -58,7 +58,7 @@ Public Class ФлешкаТесты
         Assert.Empty(Записать(Форма, Флешка))
 
         Dim Меню As New Меню_загрузчика
-        Dim Ожидаемо As New StringBuilder(File.ReadAllText("../../../../001_part/src/My/Resources/chablon11.lst"))
+        Dim Ожидаемо As New StringBuilder(File.ReadAllText("../../../../Бутлер/My/Resources/chablon11.lst"))
         For Each Строка As ListViewItem In Форма.Список.Items
             Ожидаемо.Append(Меню.Создание_текста_меню(Меню.ОпределитьТип(Строка.SubItems(3).Text), Строка.SubItems(1).Text, CInt(Строка.Text)))
         Next

@@ -4,7 +4,7 @@ Imports DiscUtils.Udf
 Imports mlst
 Imports mlst.Меню_загрузчика
 
-''' <summary>The texts and TXTSETUP.SIF (002_My).</summary>
+''' <summary>The texts and TXTSETUP.SIF (App).</summary>
 Public Class AppТесты
     <Fact>
     Sub Текст_по_номеру()
@@ -34,7 +34,7 @@ Public Class AppТесты
     End Sub
 End Class
 
-''' <summary>The boot menu and the loader files (003_mlst).</summary>
+''' <summary>The boot menu and the loader files (mlst).</summary>
 Public Class mlstТесты
     Private ReadOnly Меню As New Меню_загрузчика
 
@@ -85,7 +85,7 @@ Public Class mlstТесты
     End Sub
 End Class
 
-''' <summary>What a folder or an image holds (004_mtype).</summary>
+''' <summary>What a folder or an image holds (mtype).</summary>
 Public Class mtypeТесты
     Private ReadOnly Тип As New mtype.ТипДистрибутива
 
