@@ -1,5 +1,3 @@
-Imports TranslaterSystem.Translater
-Imports Бутлер.Language
 Imports Microsoft.Win32
 Imports System.ComponentModel
 Imports Stimulsoft.Controls.Win.DotNetBar
