@@ -20,9 +20,7 @@ Partial Public Class Form1
 
         ' Select Case True runs the first Case whose condition is True. At most one message is
         ' shown, and the picked image is cleared.
-        Dim Switch As Boolean = True
-
-        Select Case Switch
+        Select Case True
             ' An image of type Нет is always refused, whatever the list holds.
             Case тип2 = mlst.Меню_загрузчика.Тип.Нет.ToString
                 Путь_к_образу.Text = ""
@@ -50,23 +48,19 @@ Partial Public Class Form1
     Private Sub Добавить2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Добавить2.Click
         ' Once set, these flags make Обзор_образа_Click refuse later images of the same group.
         ' WindowsRT_ISO and WindowsRT_UDF share one flag, and Alkid_ISO and Alkid_UDF share the other.
-        Dim Switch As Boolean = тип2 = mlst.Меню_загрузчика.Тип.WindowsRT_ISO.ToString
-        If Switch Then
+        If тип2 = mlst.Меню_загрузчика.Тип.WindowsRT_ISO.ToString Then
             флагвиста = True
         End If
 
-        Switch = тип2 = mlst.Меню_загрузчика.Тип.WindowsRT_UDF.ToString
-        If Switch Then
+        If тип2 = mlst.Меню_загрузчика.Тип.WindowsRT_UDF.ToString Then
             флагвиста = True
         End If
 
-        Switch = тип2 = mlst.Меню_загрузчика.Тип.Alkid_ISO.ToString
-        If Switch Then
+        If тип2 = mlst.Меню_загрузчика.Тип.Alkid_ISO.ToString Then
             флагAlkid = True
         End If
 
-        Switch = тип2 = mlst.Меню_загрузчика.Тип.Alkid_UDF.ToString
-        If Switch Then
+        If тип2 = mlst.Меню_загрузчика.Тип.Alkid_UDF.ToString Then
             флагAlkid = True
         End If
 
@@ -94,9 +88,7 @@ Partial Public Class Form1
             itemNode = Nothing
         End If
 
-        Dim Switch As Boolean = True
-
-        Select Case Switch
+        Select Case True
             ' Column 3 holds the type name. Removing its entry clears the matching flag, so that
             ' type can be added again. WindowsRT_F also clears флагвиста.
             Case (itemNode.SubItems(3).Text = mlst.Меню_загрузчика.Тип.WindowsRT_F.ToString) : флагвиста = False
@@ -148,9 +140,7 @@ Partial Public Class Form1
             itemNode = Nothing
         End If
 
-        Dim Switch As Boolean = True
-
-        Select Case Switch
+        Select Case True
             Case (itemNode.SubItems(3).Text = mlst.Меню_загрузчика.Тип.WindowsRT_F.ToString) : флагвиста = False
             Case (itemNode.SubItems(3).Text = mlst.Меню_загрузчика.Тип.WindowsRT_ISO.ToString) : флагвиста = False
             Case (itemNode.SubItems(3).Text = mlst.Меню_загрузчика.Тип.WindowsRT_UDF.ToString) : флагвиста = False

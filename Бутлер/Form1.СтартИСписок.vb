@@ -89,10 +89,7 @@ Partial Public Class Form1
     Private Function ConvertByteArrayToString(ByVal byteArray As Byte()) As String
         ' Encoding.Default is the system ANSI code page, so the decoded text depends on the
         ' machine's locale.
-        Dim encoding As System.Text.Encoding = System.Text.Encoding.Default
-        Dim str1 As String
-        str1 = encoding.GetString(byteArray)
-        Return str1
+        Return System.Text.Encoding.Default.GetString(byteArray)
     End Function
 
     Public Sub GrubInstall(ByVal pr As String)
@@ -143,9 +140,7 @@ Partial Public Class Form1
     End Function
 
     Public Sub СтартX()
-        Dim _Выбор As Boolean
-        _Выбор = MsgBox(ТС.ПолучитьТекст(57), MsgBoxStyle.YesNo, ТС.ПолучитьТекст(62)) = MsgBoxResult.Yes
-        If _Выбор = True Then
+        If MsgBox(ТС.ПолучитьТекст(57), MsgBoxStyle.YesNo, ТС.ПолучитьТекст(62)) = MsgBoxResult.Yes Then
             КоллекцияЗагрузок = Список.Items
             КоличествоЗагрузок = Список.Items.Count
             ' Stopping the drive poll keeps the list and the selected target fixed while the drive
@@ -362,9 +357,9 @@ Partial Public Class Form1
         ' A directory goes to folder detection and anything else to image detection. The same test
         ' is repeated when choosing the name.
         If My.Computer.FileSystem.GetDirectoryInfo(s(0)).Exists Then
-            тип = Тип_дистрибутива.ТипСистемы_Папка(s(0).ToString).ToString
+            тип = Тип_дистрибутива.ТипСистемы_Папка(s(0)).ToString
         Else
-            тип = Тип_дистрибутива.ТипСистемы_Образ(s(0).ToString).ToString
+            тип = Тип_дистрибутива.ТипСистемы_Образ(s(0)).ToString
         End If
 
         ' Select Case True runs only the first matching case. Every rejection clears the fields
@@ -434,11 +429,11 @@ Partial Public Class Form1
 
 
         If My.Computer.FileSystem.GetDirectoryInfo(s(0)).Exists Then
-            Список.Items(x).SubItems.Add(Тип_дистрибутива.НазваниеСистемы_Папка(s(0).ToString))
+            Список.Items(x).SubItems.Add(Тип_дистрибутива.НазваниеСистемы_Папка(s(0)))
         Else
-            Список.Items(x).SubItems.Add(Тип_дистрибутива.НазваниеСистемы_Образ(s(0).ToString))
+            Список.Items(x).SubItems.Add(Тип_дистрибутива.НазваниеСистемы_Образ(s(0)))
         End If
-        Список.Items(x).SubItems.Add(s(0).ToString)
+        Список.Items(x).SubItems.Add(s(0))
         Список.Items(x).SubItems.Add(тип)
         x = x + 1
         Заполненность()

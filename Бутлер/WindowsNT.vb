@@ -45,8 +45,8 @@ Public Class WindowsNT
         Dim bytes As Byte() = CType(My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SYSTEM\MountedDevices", "\DosDevices\" & Left(Приемник_файлов, 2), "1"), Byte())
         ' Right("00" + Hex(b), 2) pads single-digit bytes, so 5 becomes "05". The last index gets
         ' CRLF instead of a comma.
-        For i As Integer = 0 To CInt(bytes.Length - 1)
-            If i = CInt(bytes.Length - 1) Then
+        For i As Integer = 0 To bytes.Length - 1
+            If i = bytes.Length - 1 Then
                 Перебитая_раскладка = Перебитая_раскладка & Microsoft.VisualBasic.Right("00" + Microsoft.VisualBasic.Hex(bytes.GetValue(i)), 2) & vbCrLf
             Else
                 Перебитая_раскладка = Перебитая_раскладка & Microsoft.VisualBasic.Right("00" + Microsoft.VisualBasic.Hex(bytes.GetValue(i)), 2) & ","
@@ -274,8 +274,8 @@ Public Class WindowsNT
         Общий_размер_загруженных_файлов = Общий_размер_загруженных_файлов + 60000
         Dim Перебитая_раскладка As String = vbCrLf
         Dim bytes As Byte() = CType(My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SYSTEM\MountedDevices", "\DosDevices\" & Left(Приемник_файлов, 2), "1"), Byte())
-        For i As Integer = 0 To CInt(bytes.Length - 1)
-            If i = CInt(bytes.Length - 1) Then
+        For i As Integer = 0 To bytes.Length - 1
+            If i = bytes.Length - 1 Then
                 Перебитая_раскладка = Перебитая_раскладка & Microsoft.VisualBasic.Right("00" + Microsoft.VisualBasic.Hex(bytes.GetValue(i)), 2) & vbCrLf
             Else
                 Перебитая_раскладка = Перебитая_раскладка & Microsoft.VisualBasic.Right("00" + Microsoft.VisualBasic.Hex(bytes.GetValue(i)), 2) & ","
@@ -471,8 +471,8 @@ Public Class WindowsNT
         Общий_размер_загруженных_файлов = Общий_размер_загруженных_файлов + 60000
         Dim Перебитая_раскладка As String = vbCrLf
         Dim bytes As Byte() = CType(My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SYSTEM\MountedDevices", "\DosDevices\" & Left(Приемник_файлов, 2), "1"), Byte())
-        For i As Integer = 0 To CInt(bytes.Length - 1)
-            If i = CInt(bytes.Length - 1) Then
+        For i As Integer = 0 To bytes.Length - 1
+            If i = bytes.Length - 1 Then
                 Перебитая_раскладка = Перебитая_раскладка & Microsoft.VisualBasic.Right("00" + Microsoft.VisualBasic.Hex(bytes.GetValue(i)), 2) & vbCrLf
             Else
                 Перебитая_раскладка = Перебитая_раскладка & Microsoft.VisualBasic.Right("00" + Microsoft.VisualBasic.Hex(bytes.GetValue(i)), 2) & ","
