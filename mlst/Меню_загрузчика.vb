@@ -165,7 +165,7 @@ Public Class Меню_загрузчика
 
         ' Two leading LF characters put a blank line before each entry, so returned entries can be
         ' joined straight into one menu text. Only LF is used, never CR.
-        Return Chr(10) & Chr(10) & Заголовок & Chr(10) & стр
+        Return vbLf & vbLf & Заголовок & vbLf & стр
     End Function
     Public Sub Создание_файлов_загрузчика(ByVal Путь As String, ByVal Текст_меню As String, ByVal Тема_оформления_меню() As Byte, ByVal Версия_GRUB4DOS As Версия)
 

@@ -48,7 +48,7 @@ Public Class ТипДистрибутива
             ' The value must be in double quotes. Splitting on the quote character leaves the text
             ' between the first pair at index 1. For example, productname = "Windows XP
             ' Professional" gives Windows XP Professional.
-            Return ПолучитьТекст.ПолучитьТекст(1) & " " & Split(Рег_выражение.Value, Chr(34)).GetValue(1)
+            Return ПолучитьТекст.ПолучитьТекст(1) & " " & Split(Рег_выражение.Value, ControlChars.Quote).GetValue(1)
 
         ElseIf (WinVista_Файл And WindowsPE_Файл And НазваниеWindows_Файл) = True Then
             ' The manifest is read from whichever of install.wim, install.swm or install.esd exists.
@@ -167,7 +167,7 @@ Public Class ТипДистрибутива
                     Dim Текст_в_файл As String = System.Text.Encoding.Default.GetString(ДвоичныйФайл)
                     Dim Регулярное_Выражение As New Regex("productname\s{0,5}=.{0,}", RegexOptions.IgnoreCase)
                     Dim Рег_выражение As Match = Регулярное_Выражение.Match(Текст_в_файл)
-                    Return ПолучитьТекст.ПолучитьТекст(1) & " " & Split(Рег_выражение.Value, Chr(34)).GetValue(1)
+                    Return ПолучитьТекст.ПолучитьТекст(1) & " " & Split(Рег_выражение.Value, ControlChars.Quote).GetValue(1)
                 ElseIf WinXP_Файл_1 = True Then
                     Return "Windows Live CD"
                 ElseIf (WinVista_Файл And WindowsPE_Файл And НазваниеWindows_Файл) = True Then
@@ -248,7 +248,7 @@ Public Class ТипДистрибутива
                     Dim Текст_в_файл As String = System.Text.Encoding.Default.GetString(ДвоичныйФайл)
                     Dim Регулярное_Выражение As New Regex("productname\s{0,5}=.{0,}", RegexOptions.IgnoreCase)
                     Dim Рег_выражение As Match = Регулярное_Выражение.Match(Текст_в_файл)
-                    Return ПолучитьТекст.ПолучитьТекст(1) & " " & Split(Рег_выражение.Value, Chr(34)).GetValue(1)
+                    Return ПолучитьТекст.ПолучитьТекст(1) & " " & Split(Рег_выражение.Value, ControlChars.Quote).GetValue(1)
                 ElseIf WinXP_Файл_1 = True Then
                     Return "Windows Live CD"
                 ElseIf (WinVista_Файл And WindowsPE_Файл And НазваниеWindows_Файл) = True Then
