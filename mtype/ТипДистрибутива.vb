@@ -14,7 +14,7 @@ Public Class ТипДистрибутива
     ''' <summary>
     ''' Texts 1, 3 and 4 used below are taken from here by index.
     ''' </summary>
-    Dim ПолучитьТекст As New lang.Language
+    Dim Тексты As New lang.Language
 
     Public Образk As New Object
 
@@ -48,7 +48,7 @@ Public Class ТипДистрибутива
             ' The value must be in double quotes. Splitting on the quote character leaves the text
             ' between the first pair at index 1. For example, productname = "Windows XP
             ' Professional" gives Windows XP Professional.
-            Return ПолучитьТекст.ПолучитьТекст(1) & " " & Split(Рег_выражение.Value, ControlChars.Quote).GetValue(1)
+            Return Тексты.ПолучитьТекст(1) & " " & Split(Рег_выражение.Value, ControlChars.Quote).GetValue(1)
 
         ElseIf (WinVista_Файл And WindowsPE_Файл And НазваниеWindows_Файл) = True Then
             ' The manifest is read from whichever of install.wim, install.swm or install.esd exists.
@@ -63,7 +63,7 @@ Public Class ТипДистрибутива
             ' Mid is 1-based. Start 7 skips "<NAME>" (6 characters), and length minus 13 drops
             ' "<NAME>" and "</NAME>" (6 + 7). For example, "<NAME>Windows 10 Pro</NAME>" has 27
             ' characters, and 14 characters taken from position 7 give "Windows 10 Pro".
-            Return ПолучитьТекст.ПолучитьТекст(1) & " " & Mid(Рег_выражение.Value, 7, Рег_выражение.Value.Length - 13)
+            Return Тексты.ПолучитьТекст(1) & " " & Mid(Рег_выражение.Value, 7, Рег_выражение.Value.Length - 13)
         Else
             Return ""
 
@@ -94,18 +94,18 @@ Public Class ТипДистрибутива
 
         ' One stream is shared by every reader created in this call, and Using closes it on every
         ' return.
-        Using Entre As FileStream = File.OpenRead(Источник_дистрибутива)
+        Using Поток_образа As FileStream = File.OpenRead(Источник_дистрибутива)
             ' The UDF test comes first. Anything that is not UDF is read as plain ISO 9660.
-            If UdfReader.Detect(Entre) = True Then
-                Dim UDF As New UdfReader(Entre)
+            If UdfReader.Detect(Поток_образа) = True Then
+                Dim UDF As New UdfReader(Поток_образа)
                 ' The UDF image also gets an ISO 9660 reader on the same stream, used only for
                 ' HasBootImage. The True argument enables Joliet names.
-                Dim ISO As New CDReader(Entre, True)
+                Dim ISO As New CDReader(Поток_образа, True)
                 Dim Текст_в_файле As String = ""
-                Dim Получить_битность As Boolean = UDF.FileExists("\A386\txtsetup.sif")
+                Dim A386_txtsetup As Boolean = UDF.FileExists("\A386\txtsetup.sif")
                 Dim WinXP_Файл_2 As Boolean = UDF.FileExists("\i386\txtsetup.sif")
                 'Читаем txtsetup.sif
-                If Получить_битность = True Then
+                If A386_txtsetup = True Then
                     Dim ПолучитьФайл As SparseStream = UDF.OpenFile("\A386\txtsetup.sif", FileMode.Open)
                     ' VB arrays take an upper bound, so Length - 1 gives exactly Length bytes. An
                     ' empty file gives an empty array.
@@ -155,7 +155,7 @@ Public Class ТипДистрибутива
                 ' productname.
                 If (WinXP_Файл_1 And WinXP_Файл_3 And WinXP_Файл_2 And Program_ERDCommander) = True Then
                     Return "ERD Commander"
-                ElseIf (WinXP_Файл_1tm And WinXP_Файл_3tm And Получить_битность And Program_AlkidLiveCD) = True Then
+                ElseIf (WinXP_Файл_1tm And WinXP_Файл_3tm And A386_txtsetup And Program_AlkidLiveCD) = True Then
                     Return "Alkid Live CD"
                 ElseIf (WinXP_Файл_1 And WinXP_Файл_3 And WinXP_Файл_2 And WinXP_Файл_4) = True Then
                     Dim ПолучитьФайл As SparseStream = UDF.OpenFile("\i386\txtsetup.sif", FileMode.Open)
@@ -167,7 +167,7 @@ Public Class ТипДистрибутива
                     Dim Текст_в_файл As String = System.Text.Encoding.Default.GetString(ДвоичныйФайл)
                     Dim Регулярное_Выражение As New Regex("productname\s{0,5}=.{0,}", RegexOptions.IgnoreCase)
                     Dim Рег_выражение As Match = Регулярное_Выражение.Match(Текст_в_файл)
-                    Return ПолучитьТекст.ПолучитьТекст(1) & " " & Split(Рег_выражение.Value, ControlChars.Quote).GetValue(1)
+                    Return Тексты.ПолучитьТекст(1) & " " & Split(Рег_выражение.Value, ControlChars.Quote).GetValue(1)
                 ElseIf WinXP_Файл_1 = True Then
                     Return "Windows Live CD"
                 ElseIf (WinVista_Файл And WindowsPE_Файл And НазваниеWindows_Файл) = True Then
@@ -176,7 +176,7 @@ Public Class ТипДистрибутива
                     Dim Текст_манифеста As String = WimFile.Manifest
                     Dim Регулярное_Выражение As New Regex("<NAME>.{0,50}</NAME>", RegexOptions.IgnoreCase)
                     Dim Рег_выражение As Match = Регулярное_Выражение.Match(Текст_манифеста)
-                    Return ПолучитьТекст.ПолучитьТекст(1) & " " & Mid(Рег_выражение.Value, 7, Рег_выражение.Value.Length - 13)
+                    Return Тексты.ПолучитьТекст(1) & " " & Mid(Рег_выражение.Value, 7, Рег_выражение.Value.Length - 13)
                 ElseIf Kasper = True Then
                     Return "Kaspersky Rescue Disc"
                 ElseIf DrWebLiveCD = True Then
@@ -188,15 +188,15 @@ Public Class ТипДистрибутива
                 ElseIf isoLiveCD = True Then
                     Return "Live CD"
                 Else
-                    Return ПолучитьТекст.ПолучитьТекст(4)
+                    Return Тексты.ПолучитьТекст(4)
                 End If
             Else
-                Dim ISO As New CDReader(Entre, True)
+                Dim ISO As New CDReader(Поток_образа, True)
                 Dim Текст_в_файле As String = ""
-                Dim Получить_битность As Boolean = ISO.FileExists("\A386\txtsetup.sif")
+                Dim A386_txtsetup As Boolean = ISO.FileExists("\A386\txtsetup.sif")
                 Dim WinXP_Файл_2 As Boolean = ISO.FileExists("\i386\txtsetup.sif")
                 'Читаем txtsetup.sif
-                If Получить_битность = True Then
+                If A386_txtsetup = True Then
                     Dim ПолучитьФайл As SparseStream = ISO.OpenFile("\A386\txtsetup.sif", FileMode.Open)
                     Dim ДвоичныйФайл(ПолучитьФайл.Length - 1) As Byte
                     ПолучитьФайл.Position = 0
@@ -235,9 +235,9 @@ Public Class ТипДистрибутива
                 If (WinXP_Файл_1 And WinXP_Файл_3 And WinXP_Файл_2 And Program_ERDCommander) = True Then
                     ' In this ISO branch, text 3 is put before the ERD Commander and Alkid names. The
                     ' UDF branch returns the bare names.
-                    Return ПолучитьТекст.ПолучитьТекст(3) & " " & "ERD Commander"
-                ElseIf (WinXP_Файл_1tm And WinXP_Файл_3tm And Получить_битность And Program_AlkidLiveCD) = True Then
-                    Return ПолучитьТекст.ПолучитьТекст(3) & " " & "Alkid Live CD"
+                    Return Тексты.ПолучитьТекст(3) & " " & "ERD Commander"
+                ElseIf (WinXP_Файл_1tm And WinXP_Файл_3tm And A386_txtsetup And Program_AlkidLiveCD) = True Then
+                    Return Тексты.ПолучитьТекст(3) & " " & "Alkid Live CD"
                 ElseIf (WinXP_Файл_1 And WinXP_Файл_3 And WinXP_Файл_2 And WinXP_Файл_4) = True Then
                     Dim ПолучитьФайл As SparseStream = ISO.OpenFile("\i386\txtsetup.sif", FileMode.Open)
                     Dim ДвоичныйФайл(ПолучитьФайл.Length - 1) As Byte
@@ -248,7 +248,7 @@ Public Class ТипДистрибутива
                     Dim Текст_в_файл As String = System.Text.Encoding.Default.GetString(ДвоичныйФайл)
                     Dim Регулярное_Выражение As New Regex("productname\s{0,5}=.{0,}", RegexOptions.IgnoreCase)
                     Dim Рег_выражение As Match = Регулярное_Выражение.Match(Текст_в_файл)
-                    Return ПолучитьТекст.ПолучитьТекст(1) & " " & Split(Рег_выражение.Value, ControlChars.Quote).GetValue(1)
+                    Return Тексты.ПолучитьТекст(1) & " " & Split(Рег_выражение.Value, ControlChars.Quote).GetValue(1)
                 ElseIf WinXP_Файл_1 = True Then
                     Return "Windows Live CD"
                 ElseIf (WinVista_Файл And WindowsPE_Файл And НазваниеWindows_Файл) = True Then
@@ -257,7 +257,7 @@ Public Class ТипДистрибутива
                     Dim Текст_манифеста As String = WimFile.Manifest
                     Dim Регулярное_Выражение As New Regex("<NAME>.{0,50}</NAME>", RegexOptions.IgnoreCase)
                     Dim Рег_выражение As Match = Регулярное_Выражение.Match(Текст_манифеста)
-                    Return ПолучитьТекст.ПолучитьТекст(1) & " " & Mid(Рег_выражение.Value, 7, Рег_выражение.Value.Length - 13)
+                    Return Тексты.ПолучитьТекст(1) & " " & Mid(Рег_выражение.Value, 7, Рег_выражение.Value.Length - 13)
                 ElseIf Kasper = True Then
                     Return "Kaspersky Rescue Disc"
                 ElseIf DrWebLiveCD = True Then
@@ -269,7 +269,7 @@ Public Class ТипДистрибутива
                 ElseIf isoLiveCD = True Then
                     Return "Live CD"
                 Else
-                    Return ПолучитьТекст.ПолучитьТекст(4)
+                    Return Тексты.ПолучитьТекст(4)
                 End If
             End If
         End Using
@@ -277,14 +277,14 @@ Public Class ТипДистрибутива
 
     ' Функция считывает тип системы по образу
     Public Function ТипСистемы_Образ(ByVal Источник_дистрибутива As String) As mlst.Меню_загрузчика.Тип
-        Using Entre As FileStream = File.OpenRead(Источник_дистрибутива)
-            If UdfReader.Detect(Entre) = True Then
-                Dim UDF As New UdfReader(Entre)
-                Dim ISO As New CDReader(Entre, True)
+        Using Поток_образа As FileStream = File.OpenRead(Источник_дистрибутива)
+            If UdfReader.Detect(Поток_образа) = True Then
+                Dim UDF As New UdfReader(Поток_образа)
+                Dim ISO As New CDReader(Поток_образа, True)
                 Dim Текст_в_файле As String = ""
-                Dim Получить_битность As Boolean = UDF.FileExists("\A386\txtsetup.sif")
+                Dim A386_txtsetup As Boolean = UDF.FileExists("\A386\txtsetup.sif")
                 'Читаем txtsetup.sif
-                If Получить_битность = True Then
+                If A386_txtsetup = True Then
                     Dim ПолучитьФайл As SparseStream = UDF.OpenFile("\A386\txtsetup.sif", FileMode.Open)
                     Dim ДвоичныйФайл(ПолучитьФайл.Length - 1) As Byte
                     ПолучитьФайл.Position = 0
@@ -302,7 +302,7 @@ Public Class ТипДистрибутива
                 Dim WinXP_Файл_4 As Boolean = UDF.FileExists("\i386\txtsetup.sif")
                 Dim WinXP_Файл_1tm As Boolean = UDF.FileExists("\A386\setupldr.bin")
                 Dim WinXP_Файл_3tm As Boolean = UDF.FileExists("\A386\ntdetect.com")
-                Получить_битность = UDF.FileExists("\A386\txtsetup.sif")
+                A386_txtsetup = UDF.FileExists("\A386\txtsetup.sif")
                 Dim Program_AlkidLiveCD As Boolean = InStr(Текст_в_файле, "Starting Alkid Live", CompareMethod.Binary) <> 0
                 'Другие файлы
                 Dim WinXP_Файл_5 As Boolean = UDF.FileExists("\i386\NTDLL.dll")
@@ -315,7 +315,7 @@ Public Class ТипДистрибутива
                 Dim Boot_files As Boolean = UDF.FileExists("\boot\isolinux\isolinux.bin")
 
                 ' The UDF branch returns Alkid_UDF, while the ISO branch returns Alkid_ISO.
-                If (WinXP_Файл_1tm And WinXP_Файл_3tm And Получить_битность And Program_AlkidLiveCD) = True Then
+                If (WinXP_Файл_1tm And WinXP_Файл_3tm And A386_txtsetup And Program_AlkidLiveCD) = True Then
                     Return Тип.Alkid_UDF
                 ElseIf (WinXP_Файл_1 And WinXP_Файл_3 And WinXP_Файл_4 And WinXP_Файл_5) = True Then
                     Return Тип.WindowsNT_UDF
@@ -338,11 +338,11 @@ Public Class ТипДистрибутива
                     Return Тип.Нет
                 End If
             Else
-                Dim ISO As New CDReader(Entre, True)
+                Dim ISO As New CDReader(Поток_образа, True)
                 Dim Текст_в_файле As String = ""
-                Dim Получить_битность As Boolean = ISO.FileExists("\A386\txtsetup.sif")
+                Dim A386_txtsetup As Boolean = ISO.FileExists("\A386\txtsetup.sif")
                 'Читаем txtsetup.sif
-                If Получить_битность = True Then
+                If A386_txtsetup = True Then
                     Dim ПолучитьФайл As SparseStream = ISO.OpenFile("\A386\txtsetup.sif", FileMode.Open)
                     Dim ДвоичныйФайл(ПолучитьФайл.Length - 1) As Byte
                     ПолучитьФайл.Position = 0
@@ -369,7 +369,7 @@ Public Class ТипДистрибутива
                 Dim Eset As Boolean = ISO.Exists("\sysrescue\base\004-eset.lzm")
                 Dim Boot_files As Boolean = ISO.FileExists("\boot\isolinux\isolinux.bin")
 
-                If (WinXP_Файл_1tm And WinXP_Файл_3tm And Получить_битность And Program_AlkidLiveCD) = True Then
+                If (WinXP_Файл_1tm And WinXP_Файл_3tm And A386_txtsetup And Program_AlkidLiveCD) = True Then
                     Return Тип.Alkid_ISO
                 ElseIf (WinXP_Файл_1 And WinXP_Файл_3 And WinXP_Файл_4 And WinXP_Файл_5) = True Then
                     Return Тип.WindowsNT_ISO
