@@ -80,7 +80,7 @@ Module Помощь
     Sub ДобавитьПапку(ByVal Форма As Бутлер.Form1, ByVal Путь As String)
         Форма.Путь_к_папке.Text = Путь
         Форма.Название_папки.Text = Тип.НазваниеСистемы_Папка(Путь)
-        Задать(Форма, "тип1", Тип.ТипСистемы_Папка(Путь).ToString)
+        Задать(Форма, "тип_папки", Тип.ТипСистемы_Папка(Путь).ToString)
         Вызвать(Форма, "Добавить1_Click")
     End Sub
 
@@ -88,7 +88,7 @@ Module Помощь
     Sub ДобавитьОбраз(ByVal Форма As Бутлер.Form1, ByVal Путь As String)
         Форма.Путь_к_образу.Text = Путь
         Форма.Название_образа.Text = Тип.НазваниеСистемы_Образ(Путь)
-        Задать(Форма, "тип2", Тип.ТипСистемы_Образ(Путь).ToString)
+        Задать(Форма, "тип_образа", Тип.ТипСистемы_Образ(Путь).ToString)
         Вызвать(Форма, "Добавить2_Click")
     End Sub
 
@@ -116,7 +116,7 @@ Module Помощь
     ''' <summary>Drops a file or folder on the boot list.</summary>
     Sub Бросить(ByVal Форма As Бутлер.Form1, ByVal Путь As String)
         Dim Данные As New DataObject(DataFormats.FileDrop, New String() {Путь.TrimEnd(Path.DirectorySeparatorChar)})
-        Вызвать(Форма, "Список_DragDrop1", Nothing, New DragEventArgs(Данные, 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
+        Вызвать(Форма, "Список_DragDrop", Nothing, New DragEventArgs(Данные, 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
     End Sub
 
     ''' <summary>A fresh main form, made the way the program makes it, with the settings given.</summary>
@@ -126,7 +126,7 @@ Module Помощь
         Microsoft.Win32.Registry.SetValue(Ключ, "Grub", "3")
         Бутлер.My.MyProject.Forms.Form1 = Nothing
         Dim Форма As Бутлер.Form1 = Бутлер.My.MyProject.Forms.Form1
-        Задать(Форма, "x", 0)
+        Задать(Форма, "КоличествоПунктов", 0)
         Форма.Show()
         Application.DoEvents()
         Return Форма

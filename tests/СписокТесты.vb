@@ -23,7 +23,7 @@ Public Class СписокТесты
     <Fact>
     Sub Команды_добавляются_со_своими_типами()
         Dim Форма As Form1 = НоваяФорма()
-        For Each Кнопка As String In {"Запуск_HDD_Click", "Запуск_CD_Click", "Консоль_Click_1", "Перезагрузка_Click", "Выключение_Click"}
+        For Each Кнопка As String In {"Запуск_HDD_Click", "Запуск_CD_Click", "Консоль_Click", "Перезагрузка_Click", "Выключение_Click"}
             Вызвать(Форма, Кнопка)
             Assert.True(Форма.Добавить3.Enabled)
             Вызвать(Форма, "Добавить3_Click")
@@ -69,7 +69,7 @@ Public Class СписокТесты
     Sub Удаление_кнопками_снимает_флаги_Alkid_и_KRD_и_перенумеровывает()
         Dim Форма As Form1 = НоваяФорма()
         Dim Alkid As String = ПапкаAlkid()
-        Вызвать(Форма, "Консоль_Click_1")
+        Вызвать(Форма, "Консоль_Click")
         Вызвать(Форма, "Добавить3_Click")
         ДобавитьОбраз(Форма, Образ(Alkid))
         Dim Kasper As String = НоваяПапка()
@@ -94,7 +94,7 @@ Public Class СписокТесты
     Sub Шаг_тем_показывает_название_картинку_и_текстовый_режим()
         Dim Форма As Form1 = НоваяФорма(SelectTheme:=True, ShowDrive:=True)
         Assert.Equal(ТС.ПолучитьТекст(32), Форма.Далее.Text)
-        Вызвать(Форма, "Консоль_Click_1")
+        Вызвать(Форма, "Консоль_Click")
         Вызвать(Форма, "Добавить3_Click")
         Форма.Список_дисков.Items(0).Selected = True
         Assert.True(Форма.Далее.Enabled)
@@ -109,7 +109,7 @@ Public Class СписокТесты
         Вызвать(Форма, "Темочки_MouseDoubleClick", Nothing, New MouseEventArgs(MouseButtons.Left, 2, 0, 0, 0))
         Dim Картинка As Form = Application.OpenForms.Cast(Of Form)().Single(Function(Окно) TypeOf Окно Is gfx)
         Assert.NotNull(Картинка.BackgroundImage)
-        Вызвать(Картинка, "gfx_MouseClick", Nothing, Nothing)
+        Вызвать(Картинка, "gfx_DoubleClick", Nothing, Nothing)
         Assert.True(Картинка.IsDisposed)
         Форма.CheckBox1.Checked = True
         Assert.False(Форма.Темочки.Enabled)

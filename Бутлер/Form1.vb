@@ -175,7 +175,7 @@ Partial Public Class Form1
     ''' In VB.NET every name in this list gets the String type, not only the last one. All of them
     ''' start as Nothing, not as an empty string.
     ''' </summary>
-    Dim тип, тип1, тип2, тип3, ААА, АААx As String
+    Dim тип_брошенного, тип_папки, тип_образа, тип_команды, ТекстМеню As String
     Dim состпрогресса As Boolean
     ''' <summary>
     ''' This array is also Nothing until it is assigned.

@@ -157,12 +157,12 @@ Partial Public Class Form1
         ' CheckBox1 is clear.
         If SelectTheme Then
             If CheckBox1.Checked Then
-                ААА = ConvertByteArrayToString(My.Resources.chablon11)
+                ТекстМеню = ConvertByteArrayToString(My.Resources.chablon11)
             Else
-                ААА = ConvertByteArrayToString(My.Resources.chablon1)
+                ТекстМеню = ConvertByteArrayToString(My.Resources.chablon1)
             End If
         Else
-            ААА = ConvertByteArrayToString(My.Resources.chablon11)
+            ТекстМеню = ConvertByteArrayToString(My.Resources.chablon11)
         End If
         ОбщийРазмерФайлов = 0
         Строка_общего_состояния = ТС.ПолучитьТекст(103)
@@ -227,7 +227,7 @@ Partial Public Class Form1
                     Размер(c) = My.Computer.FileSystem.GetFileInfo(Источник(c)).Length
             End Select
             ОбщийРазмерФайлов = ОбщийРазмерФайлов + Размер(c)
-            ААА = ААА & МенюЗагрузчика.Создание_текста_меню(ТипСистемы(c), НаименованиеПункта(c), c)
+            ТекстМеню = ТекстМеню & МенюЗагрузчика.Создание_текста_меню(ТипСистемы(c), НаименованиеПункта(c), c)
         Next c
         ' The copy pass runs only when the summed size plus a 50000-byte margin is strictly below
         ' the free space of the drive named by the first two characters of Приемник, so Приемник
@@ -241,13 +241,13 @@ Partial Public Class Form1
             ' comparison throw.
             Select Case Grub
                 Case 1
-                    МенюЗагрузчика.Создание_файлов_загрузчика(Приемник, ААА, фон, mlst.Меню_загрузчика.Версия.v_0_4_4)
+                    МенюЗагрузчика.Создание_файлов_загрузчика(Приемник, ТекстМеню, фон, mlst.Меню_загрузчика.Версия.v_0_4_4)
                 Case 2
-                    МенюЗагрузчика.Создание_файлов_загрузчика(Приемник, ААА, фон, mlst.Меню_загрузчика.Версия.v_0_4_5_b)
+                    МенюЗагрузчика.Создание_файлов_загрузчика(Приемник, ТекстМеню, фон, mlst.Меню_загрузчика.Версия.v_0_4_5_b)
                 Case 3
-                    МенюЗагрузчика.Создание_файлов_загрузчика(Приемник, ААА, фон, mlst.Меню_загрузчика.Версия.v_0_4_6_a)
+                    МенюЗагрузчика.Создание_файлов_загрузчика(Приемник, ТекстМеню, фон, mlst.Меню_загрузчика.Версия.v_0_4_6_a)
                 Case Else
-                    МенюЗагрузчика.Создание_файлов_загрузчика(Приемник, ААА, фон, mlst.Меню_загрузчика.Версия.v_0_4_6_a)
+                    МенюЗагрузчика.Создание_файлов_загрузчика(Приемник, ТекстМеню, фон, mlst.Меню_загрузчика.Версия.v_0_4_6_a)
             End Select
             Строка_общего_состояния = ТС.ПолучитьТекст(50)
             ' This second pass runs only after the space check. Each item gets a folder named

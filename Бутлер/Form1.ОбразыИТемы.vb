@@ -11,34 +11,34 @@ Partial Public Class Form1
         If OpenFileDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
             Путь_к_образу.Text = OpenFileDialog1.FileName
             Название_образа.Text = Тип_дистрибутива.НазваниеСистемы_Образ(Путь_к_образу.Text)
-            тип2 = Тип_дистрибутива.ТипСистемы_Образ(Путь_к_образу.Text).ToString
+            тип_образа = Тип_дистрибутива.ТипСистемы_Образ(Путь_к_образу.Text).ToString
         Else
             Путь_к_образу.Text = ""
             Название_образа.Text = ""
-            тип2 = ""
+            тип_образа = ""
         End If
 
         ' Select Case True runs the first Case whose condition is True. At most one message is
         ' shown, and the picked image is cleared.
         Select Case True
             ' An image of type Нет is always refused, whatever the list holds.
-            Case тип2 = mlst.Меню_загрузчика.Тип.Нет.ToString
+            Case тип_образа = mlst.Меню_загрузчика.Тип.Нет.ToString
                 Путь_к_образу.Text = ""
                 Название_образа.Text = ""
                 MsgBox(ТС.ПолучитьТекст(96), vbCritical)
-            Case (флагвиста And тип2 = mlst.Меню_загрузчика.Тип.WindowsRT_ISO.ToString)
+            Case (флагвиста And тип_образа = mlst.Меню_загрузчика.Тип.WindowsRT_ISO.ToString)
                 Путь_к_образу.Text = ""
                 Название_образа.Text = ""
                 MsgBox(ТС.ПолучитьТекст(95), vbCritical)
-            Case (флагвиста And тип2 = mlst.Меню_загрузчика.Тип.WindowsRT_UDF.ToString)
+            Case (флагвиста And тип_образа = mlst.Меню_загрузчика.Тип.WindowsRT_UDF.ToString)
                 Путь_к_образу.Text = ""
                 Название_образа.Text = ""
                 MsgBox(ТС.ПолучитьТекст(95), vbCritical)
-            Case (флагAlkid And тип2 = mlst.Меню_загрузчика.Тип.Alkid_ISO.ToString)
+            Case (флагAlkid And тип_образа = mlst.Меню_загрузчика.Тип.Alkid_ISO.ToString)
                 Путь_к_образу.Text = ""
                 Название_образа.Text = ""
                 MsgBox(ТС.ПолучитьТекст(98), vbCritical)
-            Case (флагAlkid And тип2 = mlst.Меню_загрузчика.Тип.Alkid_UDF.ToString)
+            Case (флагAlkid And тип_образа = mlst.Меню_загрузчика.Тип.Alkid_UDF.ToString)
                 Путь_к_образу.Text = ""
                 Название_образа.Text = ""
                 MsgBox(ТС.ПолучитьТекст(98), vbCritical)
@@ -48,27 +48,27 @@ Partial Public Class Form1
     Private Sub Добавить2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Добавить2.Click
         ' Once set, these flags make Обзор_образа_Click refuse later images of the same group.
         ' WindowsRT_ISO and WindowsRT_UDF share one flag, and Alkid_ISO and Alkid_UDF share the other.
-        If тип2 = mlst.Меню_загрузчика.Тип.WindowsRT_ISO.ToString Then
+        If тип_образа = mlst.Меню_загрузчика.Тип.WindowsRT_ISO.ToString Then
             флагвиста = True
         End If
 
-        If тип2 = mlst.Меню_загрузчика.Тип.WindowsRT_UDF.ToString Then
+        If тип_образа = mlst.Меню_загрузчика.Тип.WindowsRT_UDF.ToString Then
             флагвиста = True
         End If
 
-        If тип2 = mlst.Меню_загрузчика.Тип.Alkid_ISO.ToString Then
+        If тип_образа = mlst.Меню_загрузчика.Тип.Alkid_ISO.ToString Then
             флагAlkid = True
         End If
 
-        If тип2 = mlst.Меню_загрузчика.Тип.Alkid_UDF.ToString Then
+        If тип_образа = mlst.Меню_загрузчика.Тип.Alkid_UDF.ToString Then
             флагAlkid = True
         End If
 
-        Список.Items.Add(x + 1)
-        Список.Items(x).SubItems.Add(Название_образа.Text)
-        Список.Items(x).SubItems.Add(Путь_к_образу.Text)
-        Список.Items(x).SubItems.Add(тип2)
-        x += 1
+        Список.Items.Add(КоличествоПунктов + 1)
+        Список.Items(КоличествоПунктов).SubItems.Add(Название_образа.Text)
+        Список.Items(КоличествоПунктов).SubItems.Add(Путь_к_образу.Text)
+        Список.Items(КоличествоПунктов).SubItems.Add(тип_образа)
+        КоличествоПунктов += 1
         Заполненность()
         ОчисткаПолей()
     End Sub
@@ -82,8 +82,9 @@ Partial Public Class Form1
 
         If Список.SelectedItems.Count > 0 Then
             itemNode = Список.SelectedItems(0)
-            ' Decremented only when a row is selected, so x keeps pace with the row count.
-            x -= 1
+            ' Decremented only when a row is selected, so КоличествоПунктов keeps pace with the row
+            ' count.
+            КоличествоПунктов -= 1
         Else
             itemNode = Nothing
         End If
@@ -116,15 +117,15 @@ Partial Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' Command rows use text 100 in the path column and тип3 as the type, so they never match a
+    ''' Command rows use text 100 in the path column and тип_команды as the type, so they never match a
     ''' loader type on removal.
     ''' </summary>
     Private Sub Добавить3_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Добавить3.Click
-        Список.Items.Add(x + 1)
-        Список.Items(x).SubItems.Add(Название_команды.Text)
-        Список.Items(x).SubItems.Add(ТС.ПолучитьТекст(100))
-        Список.Items(x).SubItems.Add(тип3)
-        x += 1
+        Список.Items.Add(КоличествоПунктов + 1)
+        Список.Items(КоличествоПунктов).SubItems.Add(Название_команды.Text)
+        Список.Items(КоличествоПунктов).SubItems.Add(ТС.ПолучитьТекст(100))
+        Список.Items(КоличествоПунктов).SubItems.Add(тип_команды)
+        КоличествоПунктов += 1
         Заполненность()
         ОчисткаПолей()
     End Sub
@@ -135,7 +136,7 @@ Partial Public Class Form1
 
         If Список.SelectedItems.Count > 0 Then
             itemNode = Список.SelectedItems(0)
-            x -= 1
+            КоличествоПунктов -= 1
         Else
             itemNode = Nothing
         End If
@@ -160,17 +161,17 @@ Partial Public Class Form1
         ОчисткаПолей()
     End Sub
 
-    Private Sub Список_дисков_MouseClick1(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Список_дисков.MouseClick
+    Private Sub Список_дисков_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Список_дисков.MouseClick
 
         Заполненность()
     End Sub
 
-    Private Sub Список_дисков_SelectedIndexChanged1(ByVal sender As Object, ByVal e As System.EventArgs) Handles Список_дисков.SelectedIndexChanged
+    Private Sub Список_дисков_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Список_дисков.SelectedIndexChanged
 
         Заполненность()
     End Sub
 
-    Private Sub ButtonX1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button8.Click
+    Private Sub Button8_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button8.Click
 
 
         СтартX()
@@ -192,7 +193,7 @@ Partial Public Class Form1
     ''' While checked, the theme list is locked and Button8 is enabled. The shown theme name is
     ''' cleared on every change.
     ''' </summary>
-    Private Sub CheckBox1_CheckedChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox1.CheckedChanged
+    Private Sub CheckBox1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox1.CheckedChanged
 
         Label15.Text = ""
         Темочки.Enabled = Not CheckBox1.Checked
@@ -221,7 +222,7 @@ Partial Public Class Form1
         If Темочки.SelectedItems.Count = 0 Then Label15.Text = ""
     End Sub
 
-    Private Sub ButtonX1_Click_1(sender As Object, e As System.EventArgs) Handles Button1.Click
+    Private Sub Button1_Click(sender As Object, e As System.EventArgs) Handles Button1.Click
         Me.Close()
     End Sub
 End Class

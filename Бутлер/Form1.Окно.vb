@@ -6,8 +6,8 @@ Partial Public Class Form1
     ''' <summary>
     ''' Shared fields are common to every Form1 instance.
     ''' </summary>
-    Private Shared x As Integer = 0
-    Private Shared b As Integer = 0
+    Private Shared КоличествоПунктов As Integer = 0
+    Private Shared КоличествоСтрокДисков As Integer = 0
     Private Shared r As Integer = 0
     Private Shared s As Integer = 0
 
@@ -48,7 +48,7 @@ Partial Public Class Form1
 
         ' KeyDown repeats while Ctrl is held, so each repeat saves another picture.
         If e.KeyCode = Keys.ControlKey Then
-            ' These local b and r hide the Shared fields of the same names inside this handler.
+            ' This local r hides the Shared field of the same name inside this handler.
             Dim b As New Bitmap(Me.Width, Me.Height)
 
             Dim r As New Random()
@@ -71,7 +71,7 @@ Partial Public Class Form1
             ' selected.
             If Список.SelectedItems.Count > 0 Then
                 M = Список.SelectedItems(0)
-                x -= 1
+                КоличествоПунктов -= 1
                 ' Column 3 holds the entry type. Removing an entry of a listed type clears that
                 ' type's flag, and any other type leaves the flags unchanged. An item with fewer
                 ' than four columns throws here.

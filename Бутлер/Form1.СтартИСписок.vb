@@ -203,9 +203,9 @@ Partial Public Class Form1
     End Sub
 
     Public Sub ВызовСписка()
-        ' b counts rows actually added. Hidden fixed drives are skipped, so the loop position
-        ' cannot index Список_дисков.Items.
-        b = 0
+        ' КоличествоСтрокДисков counts rows actually added. Hidden fixed drives are skipped, so
+        ' the loop position cannot index Список_дисков.Items.
+        КоличествоСтрокДисков = 0
         Список_дисков.Clear()
         КоличествоДисков = My.Computer.FileSystem.Drives.Count
 
@@ -218,15 +218,15 @@ Partial Public Class Form1
                         ' default only removable drives can be chosen.
                         If ShowDrive = True Then
                             Список_дисков.Items.Add(ТС.ПолучитьТекст(41) & " (" & Microsoft.VisualBasic.Left(drive.Name, 2) & ")")
-                            Список_дисков.Items(b).ImageIndex = 1
-                            Список_дисков.Items(b).SubItems.Add(drive.Name)
-                            b = b + 1
+                            Список_дисков.Items(КоличествоСтрокДисков).ImageIndex = 1
+                            Список_дисков.Items(КоличествоСтрокДисков).SubItems.Add(drive.Name)
+                            КоличествоСтрокДисков = КоличествоСтрокДисков + 1
                         End If
                     Case IO.DriveType.Removable
                         Список_дисков.Items.Add(ТС.ПолучитьТекст(42) & " (" & Microsoft.VisualBasic.Left(drive.Name, 2) & ")")
-                        Список_дисков.Items(b).ImageIndex = 0
-                        Список_дисков.Items(b).SubItems.Add(drive.Name)
-                        b = b + 1
+                        Список_дисков.Items(КоличествоСтрокДисков).ImageIndex = 0
+                        Список_дисков.Items(КоличествоСтрокДисков).SubItems.Add(drive.Name)
+                        КоличествоСтрокДисков = КоличествоСтрокДисков + 1
                 End Select
             Catch ex As Exception
 
@@ -248,46 +248,46 @@ Partial Public Class Form1
 
     Private Sub Запуск_HDD_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Запуск_HDD.Click
         Название_команды.Text = ТС.ПолучитьТекст(101)
-        тип3 = mlst.Меню_загрузчика.Тип.Hard_Disk.ToString
+        тип_команды = mlst.Меню_загрузчика.Тип.Hard_Disk.ToString
         ОчисткаВыделения()
         Запуск_HDD.BackColor = Color.LightSkyBlue
     End Sub
     Private Sub Запуск_CD_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Запуск_CD.Click
         Название_команды.Text = ТС.ПолучитьТекст(46)
-        тип3 = mlst.Меню_загрузчика.Тип.CD_DVD.ToString
+        тип_команды = mlst.Меню_загрузчика.Тип.CD_DVD.ToString
         ОчисткаВыделения()
         Запуск_CD.BackColor = Color.LightSkyBlue
     End Sub
-    Private Sub Консоль_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Консоль.Click
+    Private Sub Консоль_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Консоль.Click
         Название_команды.Text = ТС.ПолучитьТекст(47)
-        тип3 = mlst.Меню_загрузчика.Тип.Command_Line.ToString
+        тип_команды = mlst.Меню_загрузчика.Тип.Command_Line.ToString
         ОчисткаВыделения()
         Консоль.BackColor = Color.LightSkyBlue
     End Sub
     Private Sub Перезагрузка_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Перезагрузка.Click
         Название_команды.Text = ТС.ПолучитьТекст(39)
-        тип3 = mlst.Меню_загрузчика.Тип.Reboot.ToString
+        тип_команды = mlst.Меню_загрузчика.Тип.Reboot.ToString
         ОчисткаВыделения()
         Перезагрузка.BackColor = Color.LightSkyBlue
     End Sub
     Private Sub Выключение_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Выключение.Click
         Название_команды.Text = ТС.ПолучитьТекст(40)
-        тип3 = mlst.Меню_загрузчика.Тип.OFF.ToString
+        тип_команды = mlst.Меню_загрузчика.Тип.OFF.ToString
         ОчисткаВыделения()
         Выключение.BackColor = Color.LightSkyBlue
     End Sub
 
     Private Sub Добавить1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Добавить1.Click
         ' Marks a Vista-family entry as present, so drops and folder picks refuse a second one.
-        If тип1 = mlst.Меню_загрузчика.Тип.WindowsRT_F.ToString Then
+        If тип_папки = mlst.Меню_загрузчика.Тип.WindowsRT_F.ToString Then
             флагвиста = True
         End If
-        Список.Items.Add(x + 1)
-        Список.Items(x).SubItems.Add(Название_папки.Text)
-        Список.Items(x).SubItems.Add(Путь_к_папке.Text)
-        Список.Items(x).SubItems.Add(тип1)
+        Список.Items.Add(КоличествоПунктов + 1)
+        Список.Items(КоличествоПунктов).SubItems.Add(Название_папки.Text)
+        Список.Items(КоличествоПунктов).SubItems.Add(Путь_к_папке.Text)
+        Список.Items(КоличествоПунктов).SubItems.Add(тип_папки)
 
-        x = x + 1
+        КоличествоПунктов = КоличествоПунктов + 1
         Заполненность()
         ОчисткаПолей()
 
@@ -298,9 +298,9 @@ Partial Public Class Form1
         Dim Элемент As ListViewItem
         If Список.SelectedItems.Count > 0 Then
             Элемент = Список.SelectedItems(0)
-            ' x shrinks only when a row is selected, keeping it equal to the row count after
-            ' removal.
-            x = x - 1
+            ' КоличествоПунктов shrinks only when a row is selected, keeping it equal to the row count
+            ' after removal.
+            КоличествоПунктов = КоличествоПунктов - 1
         Else
             Элемент = Nothing
         End If
@@ -350,16 +350,16 @@ Partial Public Class Form1
     Private Sub Отмена_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Отмена.Click
         Me.Close()
     End Sub
-    Private Sub Список_DragDrop1(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles Список.DragDrop
+    Private Sub Список_DragDrop(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles Список.DragDrop
         Dim s() As String
         ' Only the first dropped path is used, and the rest are ignored.
         s = e.Data.GetData(DataFormats.FileDrop, True)
         ' A directory goes to folder detection and anything else to image detection. The same test
         ' is repeated when choosing the name.
         If My.Computer.FileSystem.GetDirectoryInfo(s(0)).Exists Then
-            тип = Тип_дистрибутива.ТипСистемы_Папка(s(0)).ToString
+            тип_брошенного = Тип_дистрибутива.ТипСистемы_Папка(s(0)).ToString
         Else
-            тип = Тип_дистрибутива.ТипСистемы_Образ(s(0)).ToString
+            тип_брошенного = Тип_дистрибутива.ТипСистемы_Образ(s(0)).ToString
         End If
 
         ' Select Case True runs only the first matching case. Every rejection clears the fields
@@ -367,48 +367,48 @@ Partial Public Class Form1
         ' flags unchanged.
         Select Case True
 
-            Case тип = "Нет"
+            Case тип_брошенного = "Нет"
                 Путь_к_образу.Text = ""
                 Название_образа.Text = ""
                 MsgBox(ТС.ПолучитьТекст(96), MsgBoxStyle.Critical)
                 Exit Sub
 
-            Case флагвиста And тип = "WindowsRT_ISO"
+            Case флагвиста And тип_брошенного = "WindowsRT_ISO"
                 Путь_к_образу.Text = ""
                 Название_образа.Text = ""
                 MsgBox(ТС.ПолучитьТекст(95), MsgBoxStyle.Critical)
                 Exit Sub
 
-            Case флагвиста And тип = "WindowsRT_UDF"
+            Case флагвиста And тип_брошенного = "WindowsRT_UDF"
                 Путь_к_образу.Text = ""
                 Название_образа.Text = ""
                 MsgBox(ТС.ПолучитьТекст(95), MsgBoxStyle.Critical)
                 Exit Sub
 
-            Case флагKRD And тип = "KRD"
+            Case флагKRD And тип_брошенного = "KRD"
                 Путь_к_образу.Text = ""
                 Название_образа.Text = ""
                 MsgBox(ТС.ПолучитьТекст(97), MsgBoxStyle.Critical)
                 Exit Sub
 
-            Case флагAlkid And тип = "Alkid_ISO"
+            Case флагAlkid And тип_брошенного = "Alkid_ISO"
                 Путь_к_образу.Text = ""
                 Название_образа.Text = ""
                 MsgBox(ТС.ПолучитьТекст(98), MsgBoxStyle.Critical)
                 Exit Sub
 
-            Case флагAlkid And тип = "Alkid_UDF"
+            Case флагAlkid And тип_брошенного = "Alkid_UDF"
                 Путь_к_образу.Text = ""
                 Название_образа.Text = ""
                 MsgBox(ТС.ПолучитьТекст(98), MsgBoxStyle.Critical)
                 Exit Sub
-            Case тип = "Нет"
+            Case тип_брошенного = "Нет"
                 Путь_к_образу.Text = ""
                 Название_папки.Text = ""
                 MsgBox(ТС.ПолучитьТекст(94), MsgBoxStyle.Critical)
                 Exit Sub
 
-            Case флагвиста And тип = "WindowsRT_F"
+            Case флагвиста And тип_брошенного = "WindowsRT_F"
                 Путь_к_образу.Text = ""
                 Название_папки.Text = ""
                 MsgBox(ТС.ПолучитьТекст(95), MsgBoxStyle.Critical)
@@ -417,29 +417,29 @@ Partial Public Class Form1
 
         ' Family flags are raised only after all checks pass. Later drops of the same family are
         ' then refused.
-        If тип = "WindowsRT_ISO" Then флагвиста = True
-        If тип = "WindowsRT_UDF" Then флагвиста = True
-        If тип = "KRD" Then флагKRD = True
-        If тип = "Alkid_ISO" Then флагAlkid = True
-        If тип = "Alkid_UDF" Then флагAlkid = True
-        If тип = "WindowsRT_F" Then флагвиста = True
+        If тип_брошенного = "WindowsRT_ISO" Then флагвиста = True
+        If тип_брошенного = "WindowsRT_UDF" Then флагвиста = True
+        If тип_брошенного = "KRD" Then флагKRD = True
+        If тип_брошенного = "Alkid_ISO" Then флагAlkid = True
+        If тип_брошенного = "Alkid_UDF" Then флагAlkid = True
+        If тип_брошенного = "WindowsRT_F" Then флагвиста = True
 
 
-        Список.Items.Add(x + 1)
+        Список.Items.Add(КоличествоПунктов + 1)
 
 
         If My.Computer.FileSystem.GetDirectoryInfo(s(0)).Exists Then
-            Список.Items(x).SubItems.Add(Тип_дистрибутива.НазваниеСистемы_Папка(s(0)))
+            Список.Items(КоличествоПунктов).SubItems.Add(Тип_дистрибутива.НазваниеСистемы_Папка(s(0)))
         Else
-            Список.Items(x).SubItems.Add(Тип_дистрибутива.НазваниеСистемы_Образ(s(0)))
+            Список.Items(КоличествоПунктов).SubItems.Add(Тип_дистрибутива.НазваниеСистемы_Образ(s(0)))
         End If
-        Список.Items(x).SubItems.Add(s(0))
-        Список.Items(x).SubItems.Add(тип)
-        x = x + 1
+        Список.Items(КоличествоПунктов).SubItems.Add(s(0))
+        Список.Items(КоличествоПунктов).SubItems.Add(тип_брошенного)
+        КоличествоПунктов = КоличествоПунктов + 1
         Заполненность()
         ОчисткаПолей()
     End Sub
-    Private Sub Список_DragEnter1(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles Список.DragEnter
+    Private Sub Список_DragEnter(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles Список.DragEnter
         Dim s() As String
         If e.Data.GetDataPresent(DataFormats.FileDrop) Then
             s = e.Data.GetData(DataFormats.FileDrop, True)
@@ -475,28 +475,28 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub Обзор_папки_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Обзор_папки.Click
+    Private Sub Обзор_папки_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Обзор_папки.Click
         FolderBrowserDialog1.Description = ТС.ПолучитьТекст(102)
         ' Cancelling clears the path, name and type, so nothing stale is added.
         If FolderBrowserDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
             Путь_к_папке.Text() = FolderBrowserDialog1.SelectedPath
             Название_папки.Text() = Тип_дистрибутива.НазваниеСистемы_Папка(Путь_к_папке.Text)
-            тип1 = Тип_дистрибутива.ТипСистемы_Папка(Путь_к_папке.Text).ToString
+            тип_папки = Тип_дистрибутива.ТипСистемы_Папка(Путь_к_папке.Text).ToString
         Else
             Путь_к_папке.Text = ""
             Название_папки.Text = ""
-            тип1 = ""
+            тип_папки = ""
         End If
 
         Select Case True
             ' A folder with no setup (type Нет) is refused outright, whatever entries are already present.
-            Case тип1 = mlst.Меню_загрузчика.Тип.Нет.ToString
+            Case тип_папки = mlst.Меню_загрузчика.Тип.Нет.ToString
                 Путь_к_образу.Text = ""
                 Название_папки.Text = ""
                 MsgBox(ТС.ПолучитьТекст(94), MsgBoxStyle.Critical)
                 Exit Sub
 
-            Case флагвиста And тип1 = mlst.Меню_загрузчика.Тип.WindowsRT_F.ToString
+            Case флагвиста And тип_папки = mlst.Меню_загрузчика.Тип.WindowsRT_F.ToString
                 Путь_к_образу.Text = ""
                 Название_папки.Text = ""
                 MsgBox(ТС.ПолучитьТекст(95), MsgBoxStyle.Critical)
