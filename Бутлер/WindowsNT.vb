@@ -72,28 +72,23 @@ Public Class WindowsNT
                 ' The answer file keeps its case: the key tests and replacements below ignore case.
                 ' It is read and written back with the ANSI code page (Encoding.Default).
                 Dim Текст_Winntsif = IO.File.ReadAllText(Источник_файлов & "\i386\WINNT.SIF", System.Text.Encoding.Default)
-                Dim Параметр_автоматического_форматирования As Boolean
                 ' This removes the copy made during the folder copy before the edited text is
                 ' written. My.Computer.FileSystem.DeleteFile throws if that copy is missing.
                 My.Computer.FileSystem.DeleteFile(Приемник_файлов & Индекс & "\WIN\i386\WINNT.SIF", FileIO.UIOption.OnlyErrorDialogs, FileIO.RecycleOption.DeletePermanently)
-                Параметр_автоматического_форматирования = True
-                ' Because the flag was just set to True, each branch runs exactly when its own
-                ' test is true, and the chain works as a plain If/ElseIf in this order: both keys
-                ' present, only msdosinitiated, only autopartition, a [data] header with neither
-                ' key, no [data] header at all. On every path the result has msdosinitiated="0"
-                ' and autopartition="0".
-                If Параметр_автоматического_форматирования = (InStr(Текст_Winntsif, "autopartition", CompareMethod.Text) > 0 And InStr(Текст_Winntsif, "msdosinitiated", CompareMethod.Text) > 0) Then
+                ' The branches go in this order: both keys present, only msdosinitiated, only
+                ' autopartition, a [data] header with neither key, no [data] header at all. On
+                ' every path the result has msdosinitiated="0" and autopartition="0".
+                If InStr(Текст_Winntsif, "autopartition", CompareMethod.Text) > 0 And InStr(Текст_Winntsif, "msdosinitiated", CompareMethod.Text) > 0 Then
                     Текст_Winntsif = System.Text.RegularExpressions.Regex.Replace(Текст_Winntsif, "msdosinitiated\s{0,5}=.{0,}", "msdosinitiated=""0""", System.Text.RegularExpressions.RegexOptions.IgnoreCase)
                     Текст_Winntsif = System.Text.RegularExpressions.Regex.Replace(Текст_Winntsif, "autopartition\s{0,5}=.{0,}", "autopartition=""0""", System.Text.RegularExpressions.RegexOptions.IgnoreCase)
-                ElseIf Параметр_автоматического_форматирования = (InStr(Текст_Winntsif, "msdosinitiated", CompareMethod.Text) > 0) Then
+                ElseIf InStr(Текст_Winntsif, "msdosinitiated", CompareMethod.Text) > 0 Then
                     Текст_Winntsif = System.Text.RegularExpressions.Regex.Replace(Текст_Winntsif, "msdosinitiated\s{0,5}=.{0,}", "msdosinitiated=""0""" & vbCrLf & "autopartition=""0""", System.Text.RegularExpressions.RegexOptions.IgnoreCase)
-                ElseIf Параметр_автоматического_форматирования = (InStr(Текст_Winntsif, "autopartition", CompareMethod.Text) > 0) Then
+                ElseIf InStr(Текст_Winntsif, "autopartition", CompareMethod.Text) > 0 Then
                     Текст_Winntsif = System.Text.RegularExpressions.Regex.Replace(Текст_Winntsif, "autopartition\s{0,5}=.{0,}", "autopartition=""0""" & vbCrLf & "msdosinitiated=""0""", System.Text.RegularExpressions.RegexOptions.IgnoreCase)
-                ElseIf Параметр_автоматического_форматирования = (InStr(Текст_Winntsif, "[data]", CompareMethod.Text) > 0) Then
+                ElseIf InStr(Текст_Winntsif, "[data]", CompareMethod.Text) > 0 Then
                     Текст_Winntsif = Replace(Текст_Winntsif, "[data]", "[data]" & vbCrLf & "msdosinitiated=""0""" & vbCrLf & "autopartition=""0""", Compare:=CompareMethod.Text)
-                ElseIf Параметр_автоматического_форматирования = (InStr(Текст_Winntsif, "[data]", CompareMethod.Text) = 0) Then
+                ElseIf InStr(Текст_Winntsif, "[data]", CompareMethod.Text) = 0 Then
                     Текст_Winntsif = "[data]" & vbCrLf & "msdosinitiated=""0""" & vbCrLf & "autopartition=""0""" & vbCrLf & vbCrLf & Текст_Winntsif
-                ElseIf Параметр_автоматического_форматирования = False Then
                 End If
                 ' Only the destination copy changes; the source answer file is left as it was.
                 IO.File.WriteAllText(Приемник_файлов & Индекс & "\WIN\i386\WINNT.SIF", Текст_Winntsif, System.Text.Encoding.Default) 'ЗАПИСЬ ИЗМЕНЕНИЙ В ФАЙЛ ОТВЕТОВ  
@@ -139,22 +134,19 @@ Public Class WindowsNT
             ' Same answer file rewrite as the i386 branch, reading the AMD64 copy.
             If My.Computer.FileSystem.FileExists(Источник_файлов & "\AMD64\WINNT.SIF") Then  'ОБРАБОТКА ФАЙЛА ОТВЕТОВ
                 Dim Текст_Winntsif = IO.File.ReadAllText(Источник_файлов & "\AMD64\WINNT.SIF", System.Text.Encoding.Default)
-                Dim Параметр_автоматического_форматирования As Boolean
                 My.Computer.FileSystem.DeleteFile(Приемник_файлов & Индекс & "\WIN\AMD64\WINNT.SIF", FileIO.UIOption.OnlyErrorDialogs, FileIO.RecycleOption.DeletePermanently)
-                Параметр_автоматического_форматирования = True
                 ' Same branch order as the i386 rewrite. Every path sets both keys to "0".
-                If Параметр_автоматического_форматирования = (InStr(Текст_Winntsif, "autopartition", CompareMethod.Text) > 0 And InStr(Текст_Winntsif, "msdosinitiated", CompareMethod.Text) > 0) Then
+                If InStr(Текст_Winntsif, "autopartition", CompareMethod.Text) > 0 And InStr(Текст_Winntsif, "msdosinitiated", CompareMethod.Text) > 0 Then
                     Текст_Winntsif = System.Text.RegularExpressions.Regex.Replace(Текст_Winntsif, "msdosinitiated\s{0,5}=.{0,}", "msdosinitiated=""0""", System.Text.RegularExpressions.RegexOptions.IgnoreCase)
                     Текст_Winntsif = System.Text.RegularExpressions.Regex.Replace(Текст_Winntsif, "autopartition\s{0,5}=.{0,}", "autopartition=""0""", System.Text.RegularExpressions.RegexOptions.IgnoreCase)
-                ElseIf Параметр_автоматического_форматирования = (InStr(Текст_Winntsif, "msdosinitiated", CompareMethod.Text) > 0) Then
+                ElseIf InStr(Текст_Winntsif, "msdosinitiated", CompareMethod.Text) > 0 Then
                     Текст_Winntsif = System.Text.RegularExpressions.Regex.Replace(Текст_Winntsif, "msdosinitiated\s{0,5}=.{0,}", "msdosinitiated=""0""" & vbCrLf & "autopartition=""0""", System.Text.RegularExpressions.RegexOptions.IgnoreCase)
-                ElseIf Параметр_автоматического_форматирования = (InStr(Текст_Winntsif, "autopartition", CompareMethod.Text) > 0) Then
+                ElseIf InStr(Текст_Winntsif, "autopartition", CompareMethod.Text) > 0 Then
                     Текст_Winntsif = System.Text.RegularExpressions.Regex.Replace(Текст_Winntsif, "autopartition\s{0,5}=.{0,}", "autopartition=""0""" & vbCrLf & "msdosinitiated=""0""", System.Text.RegularExpressions.RegexOptions.IgnoreCase)
-                ElseIf Параметр_автоматического_форматирования = (InStr(Текст_Winntsif, "[data]", CompareMethod.Text) > 0) Then
+                ElseIf InStr(Текст_Winntsif, "[data]", CompareMethod.Text) > 0 Then
                     Текст_Winntsif = Replace(Текст_Winntsif, "[data]", "[data]" & vbCrLf & "msdosinitiated=""0""" & vbCrLf & "autopartition=""0""", Compare:=CompareMethod.Text)
-                ElseIf Параметр_автоматического_форматирования = (InStr(Текст_Winntsif, "[data]", CompareMethod.Text) = 0) Then
+                ElseIf InStr(Текст_Winntsif, "[data]", CompareMethod.Text) = 0 Then
                     Текст_Winntsif = "[data]" & vbCrLf & "msdosinitiated=""0""" & vbCrLf & "autopartition=""0""" & vbCrLf & vbCrLf & Текст_Winntsif
-                ElseIf Параметр_автоматического_форматирования = False Then
                 End If
                 IO.File.WriteAllText(Приемник_файлов & Индекс & "\WIN\AMD64\WINNT.SIF", Текст_Winntsif, System.Text.Encoding.Default) 'ЗАПИСЬ ИЗМЕНЕНИЙ В ФАЙЛ ОТВЕТОВ  
             Else
@@ -304,27 +296,24 @@ Public Class WindowsNT
                 Файл_ответов.Read(Байты_файла_ответов, 0, Файл_ответов.Length)
                 Файл_ответов.Close()
                 Dim Текст_Winntsif = System.Text.Encoding.Default.GetString(Байты_файла_ответов)
-                Dim Параметр_автоматического_форматирования As Boolean
                 ' IO.File.Delete does nothing if the file is missing, so this step does not fail
                 ' when the image had no copy.
                 IO.File.Delete(Приемник_файлов & Индекс & "\WIN\i386\WINNT.SIF")
-                Параметр_автоматического_форматирования = True
                 ' Same rewrite as in the folder version. Regex.Replace changes every match in the
                 ' file, in any section. \s{0,5} allows up to five whitespace characters before
                 ' "=". The dot in .{0,} also matches a carriage return, so the line msdosinitiated
                 ' = "1" followed by CRLF becomes msdosinitiated="0" followed by a bare LF.
-                If Параметр_автоматического_форматирования = (InStr(Текст_Winntsif, "autopartition", CompareMethod.Text) > 0 And InStr(Текст_Winntsif, "msdosinitiated", CompareMethod.Text) > 0) Then
+                If InStr(Текст_Winntsif, "autopartition", CompareMethod.Text) > 0 And InStr(Текст_Winntsif, "msdosinitiated", CompareMethod.Text) > 0 Then
                     Текст_Winntsif = System.Text.RegularExpressions.Regex.Replace(Текст_Winntsif, "msdosinitiated\s{0,5}=.{0,}", "msdosinitiated=""0""", System.Text.RegularExpressions.RegexOptions.IgnoreCase)
                     Текст_Winntsif = System.Text.RegularExpressions.Regex.Replace(Текст_Winntsif, "autopartition\s{0,5}=.{0,}", "autopartition=""0""", System.Text.RegularExpressions.RegexOptions.IgnoreCase)
-                ElseIf Параметр_автоматического_форматирования = (InStr(Текст_Winntsif, "msdosinitiated", CompareMethod.Text) > 0) Then
+                ElseIf InStr(Текст_Winntsif, "msdosinitiated", CompareMethod.Text) > 0 Then
                     Текст_Winntsif = System.Text.RegularExpressions.Regex.Replace(Текст_Winntsif, "msdosinitiated\s{0,5}=.{0,}", "msdosinitiated=""0""" & vbCrLf & "autopartition=""0""", System.Text.RegularExpressions.RegexOptions.IgnoreCase)
-                ElseIf Параметр_автоматического_форматирования = (InStr(Текст_Winntsif, "autopartition", CompareMethod.Text) > 0) Then
+                ElseIf InStr(Текст_Winntsif, "autopartition", CompareMethod.Text) > 0 Then
                     Текст_Winntsif = System.Text.RegularExpressions.Regex.Replace(Текст_Winntsif, "autopartition\s{0,5}=.{0,}", "autopartition=""0""" & vbCrLf & "msdosinitiated=""0""", System.Text.RegularExpressions.RegexOptions.IgnoreCase)
-                ElseIf Параметр_автоматического_форматирования = (InStr(Текст_Winntsif, "[data]", CompareMethod.Text) > 0) Then
+                ElseIf InStr(Текст_Winntsif, "[data]", CompareMethod.Text) > 0 Then
                     Текст_Winntsif = Replace(Текст_Winntsif, "[data]", "[data]" & vbCrLf & "msdosinitiated=""0""" & vbCrLf & "autopartition=""0""", Compare:=CompareMethod.Text)
-                ElseIf Параметр_автоматического_форматирования = (InStr(Текст_Winntsif, "[data]", CompareMethod.Text) = 0) Then
+                ElseIf InStr(Текст_Winntsif, "[data]", CompareMethod.Text) = 0 Then
                     Текст_Winntsif = "[data]" & vbCrLf & "msdosinitiated=""0""" & vbCrLf & "autopartition=""0""" & vbCrLf & vbCrLf & Текст_Winntsif
-                ElseIf Параметр_автоматического_форматирования = False Then
                 End If
                 IO.File.WriteAllText(Приемник_файлов & Индекс & "\WIN\i386\WINNT.SIF", Текст_Winntsif, System.Text.Encoding.Default) 'ЗАПИСЬ ИЗМЕНЕНИЙ В ФАЙЛ ОТВЕТОВ  
             Else
@@ -370,22 +359,19 @@ Public Class WindowsNT
                 Файл_ответов.Read(Байты_файла_ответов, 0, Файл_ответов.Length)
                 Файл_ответов.Close()
                 Dim Текст_Winntsif = System.Text.Encoding.Default.GetString(Байты_файла_ответов)
-                Dim Параметр_автоматического_форматирования As Boolean
                 IO.File.Delete(Приемник_файлов & Индекс & "\WIN\AMD64\WINNT.SIF")
-                Параметр_автоматического_форматирования = True
                 ' Same branch order and regex rules as the i386 rewrite above.
-                If Параметр_автоматического_форматирования = (InStr(Текст_Winntsif, "autopartition", CompareMethod.Text) > 0 And InStr(Текст_Winntsif, "msdosinitiated", CompareMethod.Text) > 0) Then
+                If InStr(Текст_Winntsif, "autopartition", CompareMethod.Text) > 0 And InStr(Текст_Winntsif, "msdosinitiated", CompareMethod.Text) > 0 Then
                     Текст_Winntsif = System.Text.RegularExpressions.Regex.Replace(Текст_Winntsif, "msdosinitiated\s{0,5}=.{0,}", "msdosinitiated=""0""", System.Text.RegularExpressions.RegexOptions.IgnoreCase)
                     Текст_Winntsif = System.Text.RegularExpressions.Regex.Replace(Текст_Winntsif, "autopartition\s{0,5}=.{0,}", "autopartition=""0""", System.Text.RegularExpressions.RegexOptions.IgnoreCase)
-                ElseIf Параметр_автоматического_форматирования = (InStr(Текст_Winntsif, "msdosinitiated", CompareMethod.Text) > 0) Then
+                ElseIf InStr(Текст_Winntsif, "msdosinitiated", CompareMethod.Text) > 0 Then
                     Текст_Winntsif = System.Text.RegularExpressions.Regex.Replace(Текст_Winntsif, "msdosinitiated\s{0,5}=.{0,}", "msdosinitiated=""0""" & vbCrLf & "autopartition=""0""", System.Text.RegularExpressions.RegexOptions.IgnoreCase)
-                ElseIf Параметр_автоматического_форматирования = (InStr(Текст_Winntsif, "autopartition", CompareMethod.Text) > 0) Then
+                ElseIf InStr(Текст_Winntsif, "autopartition", CompareMethod.Text) > 0 Then
                     Текст_Winntsif = System.Text.RegularExpressions.Regex.Replace(Текст_Winntsif, "autopartition\s{0,5}=.{0,}", "autopartition=""0""" & vbCrLf & "msdosinitiated=""0""", System.Text.RegularExpressions.RegexOptions.IgnoreCase)
-                ElseIf Параметр_автоматического_форматирования = (InStr(Текст_Winntsif, "[data]", CompareMethod.Text) > 0) Then
+                ElseIf InStr(Текст_Winntsif, "[data]", CompareMethod.Text) > 0 Then
                     Текст_Winntsif = Replace(Текст_Winntsif, "[data]", "[data]" & vbCrLf & "msdosinitiated=""0""" & vbCrLf & "autopartition=""0""", Compare:=CompareMethod.Text)
-                ElseIf Параметр_автоматического_форматирования = (InStr(Текст_Winntsif, "[data]", CompareMethod.Text) = 0) Then
+                ElseIf InStr(Текст_Winntsif, "[data]", CompareMethod.Text) = 0 Then
                     Текст_Winntsif = "[data]" & vbCrLf & "msdosinitiated=""0""" & vbCrLf & "autopartition=""0""" & vbCrLf & vbCrLf & Текст_Winntsif
-                ElseIf Параметр_автоматического_форматирования = False Then
                 End If
                 IO.File.WriteAllText(Приемник_файлов & Индекс & "\WIN\AMD64\WINNT.SIF", Текст_Winntsif, System.Text.Encoding.Default) 'ЗАПИСЬ ИЗМЕНЕНИЙ В ФАЙЛ ОТВЕТОВ  
             Else
@@ -496,23 +482,20 @@ Public Class WindowsNT
                 Файл_ответов.Read(Байты_файла_ответов, 0, Файл_ответов.Length)
                 Файл_ответов.Close()
                 Dim Текст_Winntsif = System.Text.Encoding.Default.GetString(Байты_файла_ответов)
-                Dim Параметр_автоматического_форматирования As Boolean
                 IO.File.Delete(Приемник_файлов & Индекс & "\WIN\i386\WINNT.SIF")
-                Параметр_автоматического_форматирования = True
                 ' Same branch order and regex rules as the ISO rewrite. Every path sets both keys
                 ' to "0".
-                If Параметр_автоматического_форматирования = (InStr(Текст_Winntsif, "autopartition", CompareMethod.Text) > 0 And InStr(Текст_Winntsif, "msdosinitiated", CompareMethod.Text) > 0) Then
+                If InStr(Текст_Winntsif, "autopartition", CompareMethod.Text) > 0 And InStr(Текст_Winntsif, "msdosinitiated", CompareMethod.Text) > 0 Then
                     Текст_Winntsif = System.Text.RegularExpressions.Regex.Replace(Текст_Winntsif, "msdosinitiated\s{0,5}=.{0,}", "msdosinitiated=""0""", System.Text.RegularExpressions.RegexOptions.IgnoreCase)
                     Текст_Winntsif = System.Text.RegularExpressions.Regex.Replace(Текст_Winntsif, "autopartition\s{0,5}=.{0,}", "autopartition=""0""", System.Text.RegularExpressions.RegexOptions.IgnoreCase)
-                ElseIf Параметр_автоматического_форматирования = (InStr(Текст_Winntsif, "msdosinitiated", CompareMethod.Text) > 0) Then
+                ElseIf InStr(Текст_Winntsif, "msdosinitiated", CompareMethod.Text) > 0 Then
                     Текст_Winntsif = System.Text.RegularExpressions.Regex.Replace(Текст_Winntsif, "msdosinitiated\s{0,5}=.{0,}", "msdosinitiated=""0""" & vbCrLf & "autopartition=""0""", System.Text.RegularExpressions.RegexOptions.IgnoreCase)
-                ElseIf Параметр_автоматического_форматирования = (InStr(Текст_Winntsif, "autopartition", CompareMethod.Text) > 0) Then
+                ElseIf InStr(Текст_Winntsif, "autopartition", CompareMethod.Text) > 0 Then
                     Текст_Winntsif = System.Text.RegularExpressions.Regex.Replace(Текст_Winntsif, "autopartition\s{0,5}=.{0,}", "autopartition=""0""" & vbCrLf & "msdosinitiated=""0""", System.Text.RegularExpressions.RegexOptions.IgnoreCase)
-                ElseIf Параметр_автоматического_форматирования = (InStr(Текст_Winntsif, "[data]", CompareMethod.Text) > 0) Then
+                ElseIf InStr(Текст_Winntsif, "[data]", CompareMethod.Text) > 0 Then
                     Текст_Winntsif = Replace(Текст_Winntsif, "[data]", "[data]" & vbCrLf & "msdosinitiated=""0""" & vbCrLf & "autopartition=""0""", Compare:=CompareMethod.Text)
-                ElseIf Параметр_автоматического_форматирования = (InStr(Текст_Winntsif, "[data]", CompareMethod.Text) = 0) Then
+                ElseIf InStr(Текст_Winntsif, "[data]", CompareMethod.Text) = 0 Then
                     Текст_Winntsif = "[data]" & vbCrLf & "msdosinitiated=""0""" & vbCrLf & "autopartition=""0""" & vbCrLf & vbCrLf & Текст_Winntsif
-                ElseIf Параметр_автоматического_форматирования = False Then
                 End If
                 IO.File.WriteAllText(Приемник_файлов & Индекс & "\WIN\i386\WINNT.SIF", Текст_Winntsif, System.Text.Encoding.Default) 'ЗАПИСЬ ИЗМЕНЕНИЙ В ФАЙЛ ОТВЕТОВ  
             Else
@@ -553,22 +536,19 @@ Public Class WindowsNT
                 Файл_ответов.Read(Байты_файла_ответов, 0, Файл_ответов.Length)
                 Файл_ответов.Close()
                 Dim Текст_Winntsif = System.Text.Encoding.Default.GetString(Байты_файла_ответов)
-                Dim Параметр_автоматического_форматирования As Boolean
                 My.Computer.FileSystem.DeleteFile(Приемник_файлов & Индекс & "\WIN\AMD64\WINNT.SIF", FileIO.UIOption.OnlyErrorDialogs, FileIO.RecycleOption.DeletePermanently)
-                Параметр_автоматического_форматирования = True
                 ' Same rewrite chain as the other answer files.
-                If Параметр_автоматического_форматирования = (InStr(Текст_Winntsif, "autopartition", CompareMethod.Text) > 0 And InStr(Текст_Winntsif, "msdosinitiated", CompareMethod.Text) > 0) Then
+                If InStr(Текст_Winntsif, "autopartition", CompareMethod.Text) > 0 And InStr(Текст_Winntsif, "msdosinitiated", CompareMethod.Text) > 0 Then
                     Текст_Winntsif = System.Text.RegularExpressions.Regex.Replace(Текст_Winntsif, "msdosinitiated\s{0,5}=.{0,}", "msdosinitiated=""0""", System.Text.RegularExpressions.RegexOptions.IgnoreCase)
                     Текст_Winntsif = System.Text.RegularExpressions.Regex.Replace(Текст_Winntsif, "autopartition\s{0,5}=.{0,}", "autopartition=""0""", System.Text.RegularExpressions.RegexOptions.IgnoreCase)
-                ElseIf Параметр_автоматического_форматирования = (InStr(Текст_Winntsif, "msdosinitiated", CompareMethod.Text) > 0) Then
+                ElseIf InStr(Текст_Winntsif, "msdosinitiated", CompareMethod.Text) > 0 Then
                     Текст_Winntsif = System.Text.RegularExpressions.Regex.Replace(Текст_Winntsif, "msdosinitiated\s{0,5}=.{0,}", "msdosinitiated=""0""" & vbCrLf & "autopartition=""0""", System.Text.RegularExpressions.RegexOptions.IgnoreCase)
-                ElseIf Параметр_автоматического_форматирования = (InStr(Текст_Winntsif, "autopartition", CompareMethod.Text) > 0) Then
+                ElseIf InStr(Текст_Winntsif, "autopartition", CompareMethod.Text) > 0 Then
                     Текст_Winntsif = System.Text.RegularExpressions.Regex.Replace(Текст_Winntsif, "autopartition\s{0,5}=.{0,}", "autopartition=""0""" & vbCrLf & "msdosinitiated=""0""", System.Text.RegularExpressions.RegexOptions.IgnoreCase)
-                ElseIf Параметр_автоматического_форматирования = (InStr(Текст_Winntsif, "[data]", CompareMethod.Text) > 0) Then
+                ElseIf InStr(Текст_Winntsif, "[data]", CompareMethod.Text) > 0 Then
                     Текст_Winntsif = Replace(Текст_Winntsif, "[data]", "[data]" & vbCrLf & "msdosinitiated=""0""" & vbCrLf & "autopartition=""0""", Compare:=CompareMethod.Text)
-                ElseIf Параметр_автоматического_форматирования = (InStr(Текст_Winntsif, "[data]", CompareMethod.Text) = 0) Then
+                ElseIf InStr(Текст_Winntsif, "[data]", CompareMethod.Text) = 0 Then
                     Текст_Winntsif = "[data]" & vbCrLf & "msdosinitiated=""0""" & vbCrLf & "autopartition=""0""" & vbCrLf & vbCrLf & Текст_Winntsif
-                ElseIf Параметр_автоматического_форматирования = False Then
                 End If
                 IO.File.WriteAllText(Приемник_файлов & Индекс & "\WIN\AMD64\WINNT.SIF", Текст_Winntsif, System.Text.Encoding.Default) 'ЗАПИСЬ ИЗМЕНЕНИЙ В ФАЙЛ ОТВЕТОВ  
             Else
