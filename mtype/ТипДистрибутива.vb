@@ -52,10 +52,10 @@ Public Class ТипДистрибутива
 
         ElseIf (WinVista_Файл And WindowsPE_Файл And НазваниеWindows_Файл) = True Then
             ' The manifest is read from whichever of install.wim, install.swm or install.esd exists.
-            Dim Имя_Windows As FileStream = File.OpenRead(Источник_дистрибутива & "\sources\install." & If(НазваниеWindows_Файл_1, "wim", If(НазваниеWindows_Файл_2, "swm", "esd")))
-            Dim WimFile As New WimFile(Имя_Windows)
+            Dim Файл_установки As FileStream = File.OpenRead(Источник_дистрибутива & "\sources\install." & If(НазваниеWindows_Файл_1, "wim", If(НазваниеWindows_Файл_2, "swm", "esd")))
+            Dim WimFile As New WimFile(Файл_установки)
             Dim Текст_в_файле As String = WimFile.Manifest
-            Имя_Windows.Close()
+            Файл_установки.Close()
             ' Only the first NAME element in the manifest is used. Names longer than 50 characters
             ' do not match, and IgnoreCase also accepts lower-case tags.
             Dim Регулярное_Выражение As New Regex("<NAME>.{0,50}</NAME>", RegexOptions.IgnoreCase)
@@ -106,28 +106,28 @@ Public Class ТипДистрибутива
                 Dim WinXP_Файл_2 As Boolean = UDF.FileExists("\i386\txtsetup.sif")
                 'Читаем txtsetup.sif
                 If A386_txtsetup = True Then
-                    Dim ПолучитьФайл As SparseStream = UDF.OpenFile("\A386\txtsetup.sif", FileMode.Open)
+                    Dim Файл_txtsetup As SparseStream = UDF.OpenFile("\A386\txtsetup.sif", FileMode.Open)
                     ' VB arrays take an upper bound, so Length - 1 gives exactly Length bytes. An
                     ' empty file gives an empty array.
-                    Dim ДвоичныйФайл(ПолучитьФайл.Length - 1) As Byte
-                    ПолучитьФайл.Position = 0
-                    ПолучитьФайл.Read(ДвоичныйФайл, 0, ПолучитьФайл.Length)
+                    Dim ДвоичныйФайл(Файл_txtsetup.Length - 1) As Byte
+                    Файл_txtsetup.Position = 0
+                    Файл_txtsetup.Read(ДвоичныйФайл, 0, Файл_txtsetup.Length)
                     'Преобразуем записанные байты в строку текста
                     Текст_в_файле = System.Text.Encoding.Default.GetString(ДвоичныйФайл)
-                    ПолучитьФайл.Flush()
-                    ПолучитьФайл.Close()
+                    Файл_txtsetup.Flush()
+                    Файл_txtsetup.Close()
                 End If
                 ' This runs after the A386 read, so when both txtsetup.sif files exist, the i386 text
                 ' replaces the A386 text. The ERD Commander and Alkid checks then see the i386 text.
                 If WinXP_Файл_2 = True Then
-                    Dim ПолучитьФайл As SparseStream = UDF.OpenFile("\i386\txtsetup.sif", FileMode.Open)
-                    Dim ДвоичныйФайл(ПолучитьФайл.Length - 1) As Byte
-                    ПолучитьФайл.Position = 0
-                    ПолучитьФайл.Read(ДвоичныйФайл, 0, ПолучитьФайл.Length)
+                    Dim Файл_txtsetup As SparseStream = UDF.OpenFile("\i386\txtsetup.sif", FileMode.Open)
+                    Dim ДвоичныйФайл(Файл_txtsetup.Length - 1) As Byte
+                    Файл_txtsetup.Position = 0
+                    Файл_txtsetup.Read(ДвоичныйФайл, 0, Файл_txtsetup.Length)
                     'Преобразуем записанные байты в строку текста
                     Текст_в_файле = System.Text.Encoding.Default.GetString(ДвоичныйФайл)
-                    ПолучитьФайл.Flush()
-                    ПолучитьФайл.Close()
+                    Файл_txtsetup.Flush()
+                    Файл_txtsetup.Close()
                 End If
                 ' Читаем конфиг
                 Dim WinXP_Файл_1 As Boolean = UDF.FileExists("\i386\setupldr.bin")
@@ -158,11 +158,11 @@ Public Class ТипДистрибутива
                 ElseIf (WinXP_Файл_1tm And WinXP_Файл_3tm And A386_txtsetup And Program_AlkidLiveCD) = True Then
                     Return "Alkid Live CD"
                 ElseIf (WinXP_Файл_1 And WinXP_Файл_3 And WinXP_Файл_2 And WinXP_Файл_4) = True Then
-                    Dim ПолучитьФайл As SparseStream = UDF.OpenFile("\i386\txtsetup.sif", FileMode.Open)
-                    Dim ДвоичныйФайл(ПолучитьФайл.Length - 1) As Byte
-                    ПолучитьФайл.Position = 0
-                    ПолучитьФайл.Read(ДвоичныйФайл, 0, ПолучитьФайл.Length)
-                    ПолучитьФайл.Close()
+                    Dim Файл_txtsetup As SparseStream = UDF.OpenFile("\i386\txtsetup.sif", FileMode.Open)
+                    Dim ДвоичныйФайл(Файл_txtsetup.Length - 1) As Byte
+                    Файл_txtsetup.Position = 0
+                    Файл_txtsetup.Read(ДвоичныйФайл, 0, Файл_txtsetup.Length)
+                    Файл_txtsetup.Close()
                     'Преобразуем записанные байты в строку текста
                     Dim Текст_в_файл As String = System.Text.Encoding.Default.GetString(ДвоичныйФайл)
                     Dim Регулярное_Выражение As New Regex("productname\s{0,5}=.{0,}", RegexOptions.IgnoreCase)
@@ -171,8 +171,8 @@ Public Class ТипДистрибутива
                 ElseIf WinXP_Файл_1 = True Then
                     Return "Windows Live CD"
                 ElseIf (WinVista_Файл And WindowsPE_Файл And НазваниеWindows_Файл) = True Then
-                    Dim Имя_Windows As SparseStream = UDF.OpenFile("\sources\install.wim", FileMode.Open)
-                    Dim WimFile As New WimFile(Имя_Windows)
+                    Dim Файл_установки As SparseStream = UDF.OpenFile("\sources\install.wim", FileMode.Open)
+                    Dim WimFile As New WimFile(Файл_установки)
                     Dim Текст_манифеста As String = WimFile.Manifest
                     Dim Регулярное_Выражение As New Regex("<NAME>.{0,50}</NAME>", RegexOptions.IgnoreCase)
                     Dim Рег_выражение As Match = Регулярное_Выражение.Match(Текст_манифеста)
@@ -197,24 +197,24 @@ Public Class ТипДистрибутива
                 Dim WinXP_Файл_2 As Boolean = ISO.FileExists("\i386\txtsetup.sif")
                 'Читаем txtsetup.sif
                 If A386_txtsetup = True Then
-                    Dim ПолучитьФайл As SparseStream = ISO.OpenFile("\A386\txtsetup.sif", FileMode.Open)
-                    Dim ДвоичныйФайл(ПолучитьФайл.Length - 1) As Byte
-                    ПолучитьФайл.Position = 0
-                    ПолучитьФайл.Read(ДвоичныйФайл, 0, ПолучитьФайл.Length)
+                    Dim Файл_txtsetup As SparseStream = ISO.OpenFile("\A386\txtsetup.sif", FileMode.Open)
+                    Dim ДвоичныйФайл(Файл_txtsetup.Length - 1) As Byte
+                    Файл_txtsetup.Position = 0
+                    Файл_txtsetup.Read(ДвоичныйФайл, 0, Файл_txtsetup.Length)
                     'Преобразуем записанные байты в строку текста
                     Текст_в_файле = System.Text.Encoding.Default.GetString(ДвоичныйФайл)
-                    ПолучитьФайл.Flush()
-                    ПолучитьФайл.Close()
+                    Файл_txtsetup.Flush()
+                    Файл_txtsetup.Close()
                 End If
                 If WinXP_Файл_2 = True Then
-                    Dim ПолучитьФайл As SparseStream = ISO.OpenFile("\i386\txtsetup.sif", FileMode.Open)
-                    Dim ДвоичныйФайл(ПолучитьФайл.Length - 1) As Byte
-                    ПолучитьФайл.Position = 0
-                    ПолучитьФайл.Read(ДвоичныйФайл, 0, ПолучитьФайл.Length)
+                    Dim Файл_txtsetup As SparseStream = ISO.OpenFile("\i386\txtsetup.sif", FileMode.Open)
+                    Dim ДвоичныйФайл(Файл_txtsetup.Length - 1) As Byte
+                    Файл_txtsetup.Position = 0
+                    Файл_txtsetup.Read(ДвоичныйФайл, 0, Файл_txtsetup.Length)
                     'Преобразуем записанные байты в строку текста
                     Текст_в_файле = System.Text.Encoding.Default.GetString(ДвоичныйФайл)
-                    ПолучитьФайл.Flush()
-                    ПолучитьФайл.Close()
+                    Файл_txtsetup.Flush()
+                    Файл_txtsetup.Close()
                 End If
                 ' Читаем конфиг
                 Dim WinXP_Файл_1 As Boolean = ISO.FileExists("\i386\setupldr.bin")
@@ -239,11 +239,11 @@ Public Class ТипДистрибутива
                 ElseIf (WinXP_Файл_1tm And WinXP_Файл_3tm And A386_txtsetup And Program_AlkidLiveCD) = True Then
                     Return Тексты.ПолучитьТекст(3) & " " & "Alkid Live CD"
                 ElseIf (WinXP_Файл_1 And WinXP_Файл_3 And WinXP_Файл_2 And WinXP_Файл_4) = True Then
-                    Dim ПолучитьФайл As SparseStream = ISO.OpenFile("\i386\txtsetup.sif", FileMode.Open)
-                    Dim ДвоичныйФайл(ПолучитьФайл.Length - 1) As Byte
-                    ПолучитьФайл.Position = 0
-                    ПолучитьФайл.Read(ДвоичныйФайл, 0, ПолучитьФайл.Length)
-                    ПолучитьФайл.Close()
+                    Dim Файл_txtsetup As SparseStream = ISO.OpenFile("\i386\txtsetup.sif", FileMode.Open)
+                    Dim ДвоичныйФайл(Файл_txtsetup.Length - 1) As Byte
+                    Файл_txtsetup.Position = 0
+                    Файл_txtsetup.Read(ДвоичныйФайл, 0, Файл_txtsetup.Length)
+                    Файл_txtsetup.Close()
                     'Преобразуем записанные байты в строку текста
                     Dim Текст_в_файл As String = System.Text.Encoding.Default.GetString(ДвоичныйФайл)
                     Dim Регулярное_Выражение As New Regex("productname\s{0,5}=.{0,}", RegexOptions.IgnoreCase)
@@ -252,8 +252,8 @@ Public Class ТипДистрибутива
                 ElseIf WinXP_Файл_1 = True Then
                     Return "Windows Live CD"
                 ElseIf (WinVista_Файл And WindowsPE_Файл And НазваниеWindows_Файл) = True Then
-                    Dim Имя_Windows As SparseStream = ISO.OpenFile("\sources\install.wim", FileMode.Open)
-                    Dim WimFile As New WimFile(Имя_Windows)
+                    Dim Файл_установки As SparseStream = ISO.OpenFile("\sources\install.wim", FileMode.Open)
+                    Dim WimFile As New WimFile(Файл_установки)
                     Dim Текст_манифеста As String = WimFile.Manifest
                     Dim Регулярное_Выражение As New Regex("<NAME>.{0,50}</NAME>", RegexOptions.IgnoreCase)
                     Dim Рег_выражение As Match = Регулярное_Выражение.Match(Текст_манифеста)
@@ -285,14 +285,14 @@ Public Class ТипДистрибутива
                 Dim A386_txtsetup As Boolean = UDF.FileExists("\A386\txtsetup.sif")
                 'Читаем txtsetup.sif
                 If A386_txtsetup = True Then
-                    Dim ПолучитьФайл As SparseStream = UDF.OpenFile("\A386\txtsetup.sif", FileMode.Open)
-                    Dim ДвоичныйФайл(ПолучитьФайл.Length - 1) As Byte
-                    ПолучитьФайл.Position = 0
-                    ПолучитьФайл.Read(ДвоичныйФайл, 0, ПолучитьФайл.Length)
+                    Dim Файл_txtsetup As SparseStream = UDF.OpenFile("\A386\txtsetup.sif", FileMode.Open)
+                    Dim ДвоичныйФайл(Файл_txtsetup.Length - 1) As Byte
+                    Файл_txtsetup.Position = 0
+                    Файл_txtsetup.Read(ДвоичныйФайл, 0, Файл_txtsetup.Length)
                     'Преобразуем записанные байты в строку текста
                     Текст_в_файле = System.Text.Encoding.Default.GetString(ДвоичныйФайл)
-                    ПолучитьФайл.Flush()
-                    ПолучитьФайл.Close()
+                    Файл_txtsetup.Flush()
+                    Файл_txtsetup.Close()
                 End If
                 ' Читаем конфиг
                 Dim WinXP_Файл_1 As Boolean = UDF.FileExists("\i386\setupldr.bin")
@@ -343,14 +343,14 @@ Public Class ТипДистрибутива
                 Dim A386_txtsetup As Boolean = ISO.FileExists("\A386\txtsetup.sif")
                 'Читаем txtsetup.sif
                 If A386_txtsetup = True Then
-                    Dim ПолучитьФайл As SparseStream = ISO.OpenFile("\A386\txtsetup.sif", FileMode.Open)
-                    Dim ДвоичныйФайл(ПолучитьФайл.Length - 1) As Byte
-                    ПолучитьФайл.Position = 0
-                    ПолучитьФайл.Read(ДвоичныйФайл, 0, ПолучитьФайл.Length)
+                    Dim Файл_txtsetup As SparseStream = ISO.OpenFile("\A386\txtsetup.sif", FileMode.Open)
+                    Dim ДвоичныйФайл(Файл_txtsetup.Length - 1) As Byte
+                    Файл_txtsetup.Position = 0
+                    Файл_txtsetup.Read(ДвоичныйФайл, 0, Файл_txtsetup.Length)
                     'Преобразуем записанные байты в строку текста
                     Текст_в_файле = System.Text.Encoding.Default.GetString(ДвоичныйФайл)
-                    ПолучитьФайл.Flush()
-                    ПолучитьФайл.Close()
+                    Файл_txtsetup.Flush()
+                    Файл_txtsetup.Close()
                 End If
                 ' Читаем конфиг
                 Dim WinXP_Файл_1 As Boolean = ISO.FileExists("\i386\setupldr.bin")
