@@ -132,8 +132,8 @@ Partial Public Class Form1
             ' DiskIndex of the partition is the physical disk number. Only the first association
             ' is used, so disk 1 gives "(hd1)". A drive with no partition association returns an
             ' empty string.
-            Dim partitionIndex = oLogicDiskObj.Item("diskindex")
-            Return String.Format("(hd{0})", partitionIndex)
+            Dim diskIndex = oLogicDiskObj.Item("diskindex")
+            Return String.Format("(hd{0})", diskIndex)
         Next
         Return ""
 
