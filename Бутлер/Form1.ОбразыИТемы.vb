@@ -117,8 +117,8 @@ Partial Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' Command rows use text 100 in the path column and тип_команды as the type, so they never match a
-    ''' loader type on removal.
+    ''' Command rows use text 100 in the path column and тип_команды as the type, so they never
+    ''' match a loader type on removal.
     ''' </summary>
     Private Sub Добавить3_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Добавить3.Click
         Список.Items.Add(КоличествоПунктов + 1)
